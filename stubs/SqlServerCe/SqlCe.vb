@@ -1,0 +1,4 @@
+Namespace System.Data.SqlServerCe
+    Public Class SqlCeResultSet
+    End Class
+End Namespace
