@@ -1,0 +1,91 @@
+Imports System.Reflection
+Imports System.Threading
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Runs every test's UI work on one thread (the program's default form instances live per thread)
+''' and answers the modal dialogs and message boxes the program opens, so that no test hangs.
+''' </summary>
+Public Module UI
+
+    Private ctlUi As Control
+    Private ReadOnly expected As New List(Of KeyValuePair(Of String, Action(Of Form)))
+    Private ReadOnly seen As New HashSet(Of Form)
+    ''' <summary>Text of every message box shown, in order.</summary>
+    Public ReadOnly Messages As New List(Of String)
+    ''' <summary>Types of the dialogs that no test expected; each was closed.</summary>
+    Public ReadOnly Unexpected As New List(Of String)
+    ''' <summary>The answer to a Yes/No message box.</summary>
+    Public Answer As DialogResult = DialogResult.Yes
+
+    Sub New()
+        Dim ready As New ManualResetEvent(False)
+        Dim t As New Thread(Sub()
+                                ctlUi = New Control()
+                                ctlUi.CreateControl()
+                                Dim tmr As New Windows.Forms.Timer With {.Interval = 100}
+                                AddHandler tmr.Tick, AddressOf Answer_Dialogs
+                                tmr.Start()
+                                ready.Set()
+                                Application.Run()
+                            End Sub)
+        t.IsBackground = True
+        t.SetApartmentState(ApartmentState.STA)
+        t.Start()
+        ready.WaitOne()
+    End Sub
+
+    ''' <summary>Runs action on the UI thread and waits for it; its exception is rethrown here.</summary>
+    Public Sub Run(ByVal action As Action)
+        Dim err As Exception = Nothing
+        ctlUi.Invoke(New MethodInvoker(Sub()
+                                           Try
+                                               action()
+                                           Catch ex As Exception
+                                               err = ex
+                                           End Try
+                                       End Sub))
+        If err IsNot Nothing Then Throw New Exception(err.Message, err)
+    End Sub
+
+    ''' <summary>The next dialog of type T that opens gets handle(dialog).</summary>
+    Public Sub Expect(Of T As Form)(ByVal handle As Action(Of T))
+        SyncLock expected
+            expected.Add(New KeyValuePair(Of String, Action(Of Form))(GetType(T).Name, Sub(f) handle(DirectCast(f, T))))
+        End SyncLock
+    End Sub
+
+    ''' <summary>Expectations no dialog has met yet.</summary>
+    Public Function Pending() As Integer
+        SyncLock expected
+            Return expected.Count
+        End SyncLock
+    End Function
+
+    Private Sub Answer_Dialogs(ByVal sender As Object, ByVal e As EventArgs)
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            If Not f.Visible OrElse seen.Contains(f) OrElse f.Modal = False Then Continue For
+            seen.Add(f)
+            Dim strName As String = f.GetType().Name
+            If strName = "MessageBoxForm" Then
+                Messages.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
+                Dim buttons As MessageBoxButtons = f.GetType().GetField("msgbox_buttons", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)
+                f.DialogResult = If(buttons = MessageBoxButtons.YesNo, Answer, DialogResult.OK)
+                Continue For
+            End If
+            Dim handle As Action(Of Form) = Nothing
+            SyncLock expected
+                Dim i As Integer = expected.FindIndex(Function(x) x.Key = strName)
+                If i >= 0 Then handle = expected(i).Value : expected.RemoveAt(i)
+            End SyncLock
+            If handle Is Nothing Then
+                Unexpected.Add(strName)
+                f.Close()
+            Else
+                ctlUi.BeginInvoke(New MethodInvoker(Sub() handle(f)))
+            End If
+        Next
+    End Sub
+
+End Module
