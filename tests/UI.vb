@@ -21,9 +21,10 @@ Public Module UI
 
     Sub New()
         Dim ready As New ManualResetEvent(False)
+        Dim ctl As Control = Nothing
         Dim t As New Thread(Sub()
-                                ctlUi = New Control()
-                                ctlUi.CreateControl()
+                                ctl = New Control()
+                                ctl.CreateControl()
                                 Dim tmr As New Windows.Forms.Timer With {.Interval = 100}
                                 AddHandler tmr.Tick, AddressOf Answer_Dialogs
                                 tmr.Start()
@@ -34,6 +35,7 @@ Public Module UI
         t.SetApartmentState(ApartmentState.STA)
         t.Start()
         ready.WaitOne()
+        ctlUi = ctl
     End Sub
 
     ''' <summary>Runs action on the UI thread and waits for it; its exception is rethrown here.</summary>

@@ -114,7 +114,7 @@ Namespace VBReport.XlsReportCtrl
 
         Public Sub PreView()
             Using frm As New Form With {.Text = objCtrl.Option.ViewCaption, .WindowState = objCtrl.Option.ViewWindowState}
-                frm.Controls.Add(New TextBox With {.Multiline = True, .ReadOnly = True, .ScrollBars = ScrollBars.Both,
+                frm.Controls.Add(New TextBox With {.Multiline = True, .ReadOnly = True, .TabStop = False, .ScrollBars = ScrollBars.Both,
                                                    .Dock = DockStyle.Fill, .Text = objCtrl.PageText()})
                 frm.ShowDialog(objCtrl.FindForm())
             End Using
@@ -122,10 +122,10 @@ Namespace VBReport.XlsReportCtrl
 
         ' No printer here: the page goes to standard output, headed by the printer's and the document's names.
         Public Sub DoPrint(ByVal DocName As String)
-            Using w As New StreamWriter(Console.OpenStandardOutput())
-                w.WriteLine("[" & objCtrl.Option.PrinterName & "] " & DocName)
-                w.WriteLine(objCtrl.PageText())
-            End Using
+            Dim w As New StreamWriter(Console.OpenStandardOutput())   ' UTF-8 whatever the C locale
+            w.WriteLine("[" & objCtrl.Option.PrinterName & "] " & DocName)
+            w.WriteLine(objCtrl.PageText())
+            w.Flush()
         End Sub
 
         Public Sub PDF(ByVal stream As Stream)
