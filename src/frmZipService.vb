@@ -3,13 +3,8 @@ Public Class frmZipService
     Private Sub frmZipService_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Me.Icon = frmMain.Icon
+
         lbZip.Text = "郵便番号：" & strZipWebServiceSearchZip
-
-    End Sub
-
-    Private Sub frmZipService_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
-
-        Console.WriteLine("SHOWN")
         Cursor.Current = Cursors.WaitCursor
         Try
             Dim wc As New System.Net.WebClient
@@ -18,15 +13,14 @@ Public Class frmZipService
             lstAddress.Items.AddRange(strData.Split(New Char() {ControlChars.Cr, ControlChars.Lf}, StringSplitOptions.RemoveEmptyEntries))
             Cursor.Current = Cursors.Default
             If lstAddress.Items.Count = 0 Then
-                MessageBox.Show(Me, "該当する住所がありません。", "郵便番号変換", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                Console.WriteLine("AFTER MSG")
+                MessageBox.Show("該当する住所がありません。", "郵便番号変換", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Me.Close()
             Else
                 lstAddress.SelectedIndex = 0
             End If
         Catch ex As Exception
             Cursor.Current = Cursors.Default
-            MessageBox.Show(Me, ex.Message, "エラー発生", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            MessageBox.Show(ex.Message, "エラー発生", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Me.Close()
         End Try
 
@@ -41,7 +35,6 @@ Public Class frmZipService
     End Sub
 
     Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
-        Console.WriteLine("CANCEL")
 
         Me.Close()
 

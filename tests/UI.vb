@@ -11,13 +11,14 @@ Public Module UI
 
     Private ctlUi As Control
     Private ReadOnly expected As New List(Of KeyValuePair(Of String, Action(Of Form)))
-    Private ReadOnly seen As New HashSet(Of Form)
+    Private ReadOnly seen As New Dictionary(Of Form, Integer)
     ''' <summary>Text of every message box shown, in order.</summary>
     Public ReadOnly Messages As New List(Of String)
     ''' <summary>Types of the dialogs that no test expected; each was closed.</summary>
     Public ReadOnly Unexpected As New List(Of String)
     ''' <summary>The answer to a Yes/No message box.</summary>
     Public Answer As DialogResult = DialogResult.Yes
+    Private handlerError As Exception
 
     Sub New()
         Dim ready As New ManualResetEvent(False)
@@ -48,6 +49,8 @@ Public Module UI
                                                err = ex
                                            End Try
                                        End Sub))
+        If err Is Nothing Then err = handlerError
+        handlerError = Nothing
         If err IsNot Nothing Then Throw New Exception(err.Message, err)
     End Sub
 
@@ -67,8 +70,12 @@ Public Module UI
 
     Private Sub Answer_Dialogs(ByVal sender As Object, ByVal e As EventArgs)
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-            If Not f.Visible OrElse seen.Contains(f) OrElse f.Modal = False Then Continue For
-            seen.Add(f)
+            If Not f.Visible OrElse f.Modal = False Then Continue For
+            ' A dialog is answered on the third tick it is seen, once its Load has filled it.
+            Dim intTicks As Integer = 0
+            seen.TryGetValue(f, intTicks)
+            seen(f) = intTicks + 1
+            If intTicks <> 2 Then Continue For
             Dim strName As String = f.GetType().Name
             If strName = "MessageBoxForm" Then
                 Messages.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
@@ -85,7 +92,14 @@ Public Module UI
                 Unexpected.Add(strName)
                 f.Close()
             Else
-                ctlUi.BeginInvoke(New MethodInvoker(Sub() handle(f)))
+                ctlUi.BeginInvoke(New MethodInvoker(Sub()
+                                                        Try
+                                                            handle(f)
+                                                        Catch ex As Exception
+                                                            handlerError = ex
+                                                            f.Close()
+                                                        End Try
+                                                    End Sub))
             End If
         Next
     End Sub

@@ -54,29 +54,16 @@ Friend Class Session
             ' PRELOGIN answer: VERSION 15.0.2000, ENCRYPTION not supported, INSTOPT, THREADID, MARS off.
             Send(New Byte() {0, 0, 26, 0, 6, 1, 0, 32, 0, 1, 2, 0, 33, 0, 1, 3, 0, 34, 0, 4, 4, 0, 38, 0, 1, &HFF,
                              15, 0, 7, &HD0, 0, 0, 2, 0, 0, 0, 0, 0, 0})
-            Dim bytLogin As Byte() = Read_Message()
-            w = New BinaryWriter(New MemoryStream())
-            Dim strDb As String = Encoding.Unicode.GetString(bytLogin, BitConverter.ToUInt16(bytLogin, 68), BitConverter.ToUInt16(bytLogin, 70) * 2)
-            If Use(If(strDb = "", "master", strDb)) Then
-                Env_Change(7, New Byte() {5}.Concat(bytCollation).ToArray(), New Byte() {0})
-                ' LOGINACK: SQL_TSQL, TDS 7.4, program name and version.
-                Dim bytName As Byte() = Encoding.Unicode.GetBytes("TdsServer")
-                w.Write(CByte(&HAD)) : w.Write(CUShort(10 + bytName.Length)) : w.Write(New Byte() {1, &H74, 0, 0, 4, CByte(bytName.Length / 2)})
-                w.Write(bytName) : w.Write(New Byte() {15, 0, 7, &HD0})
-                Env_Change(4, B_VarChar("4096"), B_VarChar("4096"))
-                Done(&HFD, 0, 0, 0)
-            Else
-                Done(&HFD, 2, 0, 0)
-            End If
-            Send(CType(w.BaseStream, MemoryStream).ToArray())
             Do
                 Dim bytMsg As Byte() = Read_Message()
                 If bytMsg Is Nothing Then Exit Do
                 w = New BinaryWriter(New MemoryStream())
-                Answer(bytMsg)
+                If bytType = &H10 Then Login(bytMsg) Else Answer(bytMsg)
                 Send(CType(w.BaseStream, MemoryStream).ToArray())
             Loop
         Catch ex As IOException
+        Catch ex As Exception
+            Console.WriteLine(ex.ToString())
         Finally
             If cn IsNot Nothing Then cn.Dispose()
             objClient.Close()
@@ -119,6 +106,19 @@ Friend Class Session
         Loop Until intPos = bytData.Length
     End Sub
 
+    ''' <summary>LOGIN7: its database (ibDatabase/cchDatabase at 68/70) becomes the current one.</summary>
+    Private Sub Login(ByVal b As Byte())
+        Dim strDb As String = Encoding.Unicode.GetString(b, BitConverter.ToUInt16(b, 68), BitConverter.ToUInt16(b, 70) * 2)
+        If Not Use(If(strDb = "", "master", strDb)) Then Done(&HFD, 2, 0, 0) : Exit Sub
+        Env_Change(7, New Byte() {5}.Concat(bytCollation).ToArray(), New Byte() {0})
+        ' LOGINACK: SQL_TSQL, TDS 7.4, program name and version.
+        Dim bytName As Byte() = B_VarChar("TdsServer")
+        w.Write(CByte(&HAD)) : w.Write(CUShort(9 + bytName.Length)) : w.Write(New Byte() {1, &H74, 0, 0, 4})
+        w.Write(bytName) : w.Write(New Byte() {15, 0, 7, &HD0})
+        Env_Change(4, B_VarChar("4096"), B_VarChar("4096"))
+        Done(&HFD, 0, 0, 0)
+    End Sub
+
     '--- requests
     Private Sub Answer(ByVal bytMsg As Byte())
         If bytType = 6 Then Done(&HFD, &H20, 0, 0) : Exit Sub ' attention
@@ -148,7 +148,7 @@ Friend Class Session
         Done(&HFE, 0, 0, 0)
     End Sub
 
-    ''' <summary>A parameter value: NVARCHAR (0xE7, also as MAX), INTN (0x26) or DATETIMN (0x6F); Nothing-length is NULL.</summary>
+    ''' <summary>A parameter value: NVARCHAR (0xE7, also as MAX), INTN (0x26) or DATETIMN (0x6F); a NULL length gives DBNull.</summary>
     Private Function Read_Value(ByVal b As Byte(), ByRef p As Integer) As Object
         Dim bytKind As Byte = b(p)
         If bytKind = &HE7 Then

@@ -1,0 +1,120 @@
+Imports Shindansyo_Jibai
+
+Public Class CertificateTests
+
+    Public Sub New()
+        App.Start()
+    End Sub
+
+    <Fact>
+    Public Sub Save_Stores_The_Certificate_With_Blank_Dates_Left_Empty()
+        Certificate.Save("1001", "山田　太郎", #5/1/2024#)
+        Dim rows = App.Rows("SELECT * FROM 診断書データ WHERE 患者番号='1001'")
+        Assert.Single(rows)
+        Assert.Equal(#4/1/1980#, rows(0)("生年月日"))
+        Assert.Equal(#5/31/2024#, rows(0)("通院終了"))
+        Assert.IsType(Of DBNull)(rows(0)("終了日1"))
+        Assert.IsType(Of DBNull)(rows(0)("入院開始"))
+        Dim strCode As String = Nothing
+        UI.Run(Sub() strCode = App.Main.txtCode.Text)
+        Assert.Equal("", strCode)
+    End Sub
+
+    <Fact>
+    Public Sub Check_Data_Refuses_Each_Missing_Or_Wrong_Entry()
+        Dim cases As New Dictionary(Of String, Action) From {
+            {"患者情報が未入力です。", Sub() App.Main.txtName.Text = ""},
+            {"生年月日の入力形式が誤りです。", Sub() App.Main.txtBirth.Text = "abc"},
+            {"傷病名１の病名・開始日のいずれかが指定されていません。", Sub() App.Main.txtSDay1.Value = Nothing},
+            {"入院期間はどちらも指定して下さい。", Sub() App.Main.txtNday1.Value = #5/2/2024#},
+            {"診断日、作成日か医師名が指定されていません。", Sub() App.Main.cmbDoctor.Text = ""}}
+        For Each c In cases
+            UI.Messages.Clear()
+            UI.Run(Sub()
+                       Certificate.Fill("1009", "検査　花子", #5/1/2024#)
+                       c.Value.Invoke()
+                       App.Main.cmdSave.PerformClick()
+                       App.Main.cmdClear.PerformClick()
+                   End Sub)
+            Assert.Equal({c.Key}, UI.Messages)
+        Next
+        Assert.Empty(App.Rows("SELECT * FROM 診断書データ WHERE 患者番号='1009'"))
+    End Sub
+
+    <Fact>
+    Public Sub Recall_Edit_And_Past_Entries_Work_On_The_Patients_Rows()
+        Certificate.Save("1101", "鈴木　一郎", #5/1/2024#)
+        Certificate.Save("1101", "鈴木　一郎", #6/10/2024#)
+        Certificate.Save("1102", "佐藤　花子", #5/20/2024#)
+
+        ' 前回記録: with 氏名でチェック on only the person comes back, off the latest certificate too.
+        Dim strName As String = "", strByomei As String = "", strKeika As String = ""
+        UI.Run(Sub()
+                   App.Main.txtCode.Text = "1101"
+                   App.Main.cmdCode.PerformClick()
+                   strName = App.Main.txtName.Text : strByomei = App.Main.txtByomei1.Text
+                   App.Main.chkPerson.Checked = False
+                   App.Main.cmdCode.PerformClick()
+                   strKeika = App.Main.txtKeika.Text
+               End Sub)
+        Assert.Equal("鈴木　一郎", strName)
+        Assert.Equal("", strByomei)
+        Assert.Equal("経過0610", strKeika)
+
+        ' 修正: pick the 5/1 certificate, change it, 登録 updates that row.
+        UI.Expect(Of frmDataSelect)(Sub(f)
+                                        Dim row = f.dgvData.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells(0).Value.ToString.StartsWith("2024/05/01"))
+                                        f.dgvData.CurrentCell = row.Cells(0)
+                                        f.cmdOk.PerformClick()
+                                    End Sub)
+        UI.Run(Sub()
+                   App.Main.cmdEdit.PerformClick()
+                   strKeika = App.Main.txtKeika.Text
+                   App.Main.txtKeika.Text = "経過修正"
+                   App.Main.cmdSave.PerformClick()
+               End Sub)
+        Assert.Equal("経過0501", strKeika)
+        Dim rows = App.Rows("SELECT 症状経過 FROM 診断書データ WHERE 患者番号='1101' ORDER BY 作成日")
+        Assert.Equal({"経過修正", "経過0610"}, rows.Select(Function(r) r("症状経過").ToString))
+
+        ' 参照: double-click 症状経過 offers the patient's latest entry, and the others' in the grid.
+        ' (The patient is recalled first: after 修正 only 前回記録 turns 登録 back to a new row.)
+        Dim strOthers As New List(Of String)
+        UI.Expect(Of frmSansyoInput)(Sub(f)
+                                         strOthers.AddRange(f.dgvData.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(0).Value.ToString))
+                                         f.cmdTenki1.PerformClick()
+                                     End Sub)
+        UI.Run(Sub()
+                   App.Main.txtCode.Text = "1101"
+                   App.Main.cmdCode.PerformClick()
+                   App.Raise(App.Main.txtKeika, "OnDoubleClick")
+                   strKeika = App.Main.txtKeika.Text
+               End Sub)
+        Assert.Equal("経過0610", strKeika)
+        Assert.Contains("経過0520", strOthers)
+    End Sub
+
+    <Fact>
+    Public Sub Day_Counts_Fill_On_Entering_An_Empty_Field_And_Clear_Empties_The_Form()
+        Dim strNisu As String = "", strKept As String = "", strCleared As String = "x"
+        Dim dtmCleared As Object = Nothing
+        UI.Run(Sub()
+                   App.Main.txtNday1.Value = #5/1/2024#
+                   App.Main.txtNday2.Value = #5/10/2024#
+                   App.Main.txtNNisu.Text = ""
+                   App.Raise(App.Main.txtNNisu, "OnEnter")
+                   strNisu = App.Main.txtNNisu.Text
+                   App.Main.txtGNisu.Text = "3"
+                   App.Raise(App.Main.txtGNisu, "OnEnter")
+                   strKept = App.Main.txtGNisu.Text
+                   App.Main.cmdClear.PerformClick()
+                   strCleared = App.Main.txtNNisu.Text
+                   dtmCleared = App.Main.txtNday1.Value
+               End Sub)
+        Assert.Equal("10", strNisu)
+        Assert.Equal("3", strKept)
+        Assert.Equal("", strCleared)
+        Assert.Null(dtmCleared)
+    End Sub
+
+End Class

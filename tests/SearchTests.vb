@@ -1,0 +1,70 @@
+Imports Shindansyo_Jibai
+
+Public Class SearchTests
+
+    Public Sub New()
+        App.Start()
+    End Sub
+
+    ''' <summary>Opens 作成履歴→検索, sets the filters, searches, and hands the open form to act.</summary>
+    Private Function Search(ByVal setFilters As Action(Of frmSearch), Optional ByVal act As Action(Of frmSearch) = Nothing) As List(Of String)
+        Dim codes As New List(Of String)
+        UI.Expect(Of frmSearch)(Sub(f)
+                                    setFilters(f)
+                                    f.cmdSearch.PerformClick()
+                                    codes.AddRange(f.dgvData.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) CStr(r.Cells(0).Value & "/" & r.Cells(1).Value)))
+                                    If act IsNot Nothing Then act(f)
+                                    f.cmdClose.PerformClick()
+                                End Sub)
+        UI.Run(Sub() App.Main.mnuHistorySearch.PerformClick())
+        Return codes
+    End Function
+
+    <Fact>
+    Public Sub Each_Filter_Finds_Its_Certificates()
+        Certificate.Save("2001", "検索　一郎", #7/1/2024#, "検索医師")
+        Certificate.Save("2002", "検索　二郎", #7/15/2024#, "検索医師")
+        Certificate.Save("2003", "別名　三郎", #8/20/2024#, "検索医師")
+        Assert.Equal({"2002/検索　二郎"}, Search(Sub(f) f.txtSCode.Text = "2002"))
+        Assert.Equal({"2001/検索　一郎", "2002/検索　二郎"}, Search(Sub(f) f.txtSName.Text = "検索").OrderBy(Function(s) s))
+        Assert.Equal(3, Search(Sub(f) f.cmbDoctor.Text = "検索医師").Count)
+        Assert.Equal({"2001/検索　一郎", "2002/検索　二郎"}, Search(Sub(f)
+                                                                  f.cmbDoctor.Text = "検索医師"
+                                                                  f.txtSDay1.Value = #7/1/2024#
+                                                                  f.txtSDay2.Value = #7/31/2024#
+                                                              End Sub).OrderBy(Function(s) s))
+        Assert.Contains("2003/別名　三郎", Search(Sub(f) f.txtSByomei.Text = "頚椎"))
+        Assert.Empty(Search(Sub(f) f.txtSByomei.Text = "該当なし"))
+    End Sub
+
+    <Fact>
+    Public Sub A_Range_With_One_End_Is_Refused()
+        UI.Messages.Clear()
+        Search(Sub(f) f.txtSDay1.Value = #7/1/2024#)
+        Assert.Equal({"期間は両方指定して下さい。"}, UI.Messages)
+    End Sub
+
+    <Fact>
+    Public Sub Csv_Export_Quotes_A_Name_With_A_Comma_And_Delete_Removes_The_Row()
+        Certificate.Save("2101", "姓,名", #7/2/2024#)
+        Dim strCsv As String = Path.Combine(App.Folder, "out.csv")
+        File.Delete(strCsv)
+        Search(Sub(f) f.txtSCode.Text = "2101", Sub(f)
+                                                     If DGV2CSV(f.dgvData, strCsv) <> 0 Then Throw New Exception("DGV2CSV")
+                                                     f.cmdDelete.PerformClick()
+                                                 End Sub)
+        Dim lines = File.ReadAllLines(strCsv, System.Text.Encoding.GetEncoding("Shift_JIS"))
+        Assert.Equal(2, lines.Length)
+        Assert.StartsWith("""2101"",""姓,名""", lines(1))
+        Assert.Empty(App.Rows("SELECT * FROM 診断書データ WHERE 患者番号='2101'"))
+    End Sub
+
+    <Fact>
+    Public Sub The_Next_Start_Lists_The_Doctors()
+        Certificate.Save("2201", "医師　確認", #7/3/2024#, "医師Z")
+        Dim intCount As Integer = 0
+        UI.Run(Sub() intCount = Get_Doctor())
+        Assert.Contains("医師Z", strDoctorName.Take(intCount + 1))
+    End Sub
+
+End Class
