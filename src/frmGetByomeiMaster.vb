@@ -155,6 +155,7 @@ Public Class frmGetByomeiMaster
             Application.DoEvents()
 
         Loop
+        MyFile.Close()
 
         lngRTN = DB_Close_SQL()
 
@@ -213,6 +214,7 @@ Public Class frmGetByomeiMaster
             Application.DoEvents()
 
         Loop
+        MyFile.Close()
 
         lngRTN = DB_Close_Compact()
 

@@ -155,6 +155,7 @@ Public Class frmGetSyusyokuMaster
             Application.DoEvents()
 
         Loop
+        MyFile.Close()
 
         lngRTN = DB_Close_SQL()
 
@@ -211,6 +212,7 @@ Public Class frmGetSyusyokuMaster
             Application.DoEvents()
 
         Loop
+        MyFile.Close()
 
         lngRTN = DB_Close_Compact()
 

@@ -7,6 +7,7 @@ Public Module App
     Public ReadOnly IniFile As String = Path.Combine(Folder, "ShindansyoJibai.ini")
     Public Main As frmMain
     Public TrialText As String = ""
+    Public StartIni As String = ""
 
     ''' <summary>The first start on a fresh folder: trial dialog → 試用, then the database dialog → Compact.</summary>
     Public Sub Start()
@@ -25,6 +26,26 @@ Public Module App
                    Main = Global.Shindansyo_Jibai.My.MyProject.Forms.frmMain
                    Main.Show()
                End Sub)
+        StartIni = File.ReadAllText(IniFile)
+    End Sub
+
+    ''' <summary>The SQL Server database of this run, on the TdsServer stand-in (stubs/start.sh).</summary>
+    Public ReadOnly SqlDatabase As String = "jibai" & Date.Now.Ticks
+
+    ''' <summary>Puts the open program on engine 1 (SQL Server) or 0 (Compact) by ツール→データベース設定.</summary>
+    Public Sub Use(ByVal intEngine As Integer)
+        Start()
+        If (intDBType = 1) = (intEngine = 1) Then Return
+        UI.Expect(Of frmOptionDB3)(Sub(f)
+                                       f.rdoSQL.Checked = intEngine = 1
+                                       f.rdoCompact.Checked = intEngine <> 1
+                                       f.txtServer.Text = "127.0.0.1,14330"
+                                       f.txtDBName.Text = SqlDatabase
+                                       f.txtUser.Text = "sa"
+                                       f.txtPassword.Text = "x"
+                                       f.cmdOk.PerformClick()
+                                   End Sub)
+        UI.Run(Sub() Main.mnuToolDB.PerformClick())
     End Sub
 
     ''' <summary>Runs a query through the program's own database layer; each row as column → value.</summary>
@@ -52,7 +73,7 @@ Public Module App
 
     ''' <summary>Raises a control's event as the user's action would (OnEnter, OnDoubleClick, ...).</summary>
     Public Sub Raise(ByVal ctl As Control, ByVal strMethod As String)
-        GetType(Control).GetMethod(strMethod, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(ctl, {EventArgs.Empty})
+        ctl.GetType().GetMethod(strMethod, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(ctl, {EventArgs.Empty})
     End Sub
 
 End Module

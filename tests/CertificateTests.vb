@@ -6,8 +6,9 @@ Public Class CertificateTests
         App.Start()
     End Sub
 
-    <Fact>
-    Public Sub Save_Stores_The_Certificate_With_Blank_Dates_Left_Empty()
+    <Theory, InlineData(0), InlineData(1)>
+    Public Sub Save_Stores_The_Certificate_With_Blank_Dates_Left_Empty(ByVal intEngine As Integer)
+        App.Use(intEngine)
         Certificate.Save("1001", "山田　太郎", #5/1/2024#)
         Dim rows = App.Rows("SELECT * FROM 診断書データ WHERE 患者番号='1001'")
         Assert.Single(rows)
@@ -41,8 +42,9 @@ Public Class CertificateTests
         Assert.Empty(App.Rows("SELECT * FROM 診断書データ WHERE 患者番号='1009'"))
     End Sub
 
-    <Fact>
-    Public Sub Recall_Edit_And_Past_Entries_Work_On_The_Patients_Rows()
+    <Theory, InlineData(0), InlineData(1)>
+    Public Sub Recall_Edit_And_Past_Entries_Work_On_The_Patients_Rows(ByVal intEngine As Integer)
+        App.Use(intEngine)
         Certificate.Save("1101", "鈴木　一郎", #5/1/2024#)
         Certificate.Save("1101", "鈴木　一郎", #6/10/2024#)
         Certificate.Save("1102", "佐藤　花子", #5/20/2024#)

@@ -20,8 +20,9 @@ Public Class SearchTests
         Return codes
     End Function
 
-    <Fact>
-    Public Sub Each_Filter_Finds_Its_Certificates()
+    <Theory, InlineData(0), InlineData(1)>
+    Public Sub Each_Filter_Finds_Its_Certificates(ByVal intEngine As Integer)
+        App.Use(intEngine)
         Certificate.Save("2001", "検索　一郎", #7/1/2024#, "検索医師")
         Certificate.Save("2002", "検索　二郎", #7/15/2024#, "検索医師")
         Certificate.Save("2003", "別名　三郎", #8/20/2024#, "検索医師")
@@ -44,8 +45,9 @@ Public Class SearchTests
         Assert.Equal({"期間は両方指定して下さい。"}, UI.Messages)
     End Sub
 
-    <Fact>
-    Public Sub Csv_Export_Quotes_A_Name_With_A_Comma_And_Delete_Removes_The_Row()
+    <Theory, InlineData(0), InlineData(1)>
+    Public Sub Csv_Export_Quotes_A_Name_With_A_Comma_And_Delete_Removes_The_Row(ByVal intEngine As Integer)
+        App.Use(intEngine)
         Certificate.Save("2101", "姓,名", #7/2/2024#)
         Dim strCsv As String = Path.Combine(App.Folder, "out.csv")
         File.Delete(strCsv)
@@ -59,8 +61,9 @@ Public Class SearchTests
         Assert.Empty(App.Rows("SELECT * FROM 診断書データ WHERE 患者番号='2101'"))
     End Sub
 
-    <Fact>
-    Public Sub The_Next_Start_Lists_The_Doctors()
+    <Theory, InlineData(0), InlineData(1)>
+    Public Sub The_Next_Start_Lists_The_Doctors(ByVal intEngine As Integer)
+        App.Use(intEngine)
         Certificate.Save("2201", "医師　確認", #7/3/2024#, "医師Z")
         Dim intCount As Integer = 0
         UI.Run(Sub() intCount = Get_Doctor())

@@ -47,6 +47,10 @@ Public Module UI
                                                action()
                                            Catch ex As Exception
                                                err = ex
+                                               ' A failed step leaves no dialog behind for the next test.
+                                               For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                                                   If f.Modal Then f.Close()
+                                               Next
                                            End Try
                                        End Sub))
         If err Is Nothing Then err = handlerError
