@@ -120,3 +120,61 @@ Public Class CertificateTests
     End Sub
 
 End Class
+
+Public Class PrintTests
+
+    Public Sub New()
+        App.Start()
+    End Sub
+
+    <Theory, InlineData(0), InlineData(1)>
+    Public Sub Print_Writes_The_Pdf_Into_The_Patient_Folder_And_Saves_The_Record(ByVal intEngine As Integer)
+        App.Use(intEngine)
+        Dim strFolder As String = Path.Combine(Path.GetTempPath(), "jibai-pdf" & intEngine)
+        If Directory.Exists(strFolder) Then Directory.Delete(strFolder, True)
+        strSaveForderName = strFolder
+        Dim strCode As String = ""
+        UI.Run(Sub()
+                   Certificate.Fill("123456", "印刷　太郎", #9/1/2024#)
+                   App.Main.chkPreview.Checked = False
+                   App.Main.cmdPrint.PerformClick()
+                   strCode = App.Main.txtName.Text
+               End Sub)
+        Dim pdfs = Directory.GetFiles(Path.Combine(strFolder, "000123000", "000123400", "000123456"), "診断書-*.pdf")
+        Assert.Single(pdfs)
+        Dim p = Process.Start(New ProcessStartInfo("pdftotext", """" & pdfs(0) & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True, .StandardOutputEncoding = System.Text.Encoding.UTF8})
+        Dim strText As String = p.StandardOutput.ReadToEnd()
+        Assert.Contains("123456", strText)
+        Assert.Contains("頚椎捻挫", strText)
+        Assert.Contains("R6/9/1", strText)
+        Dim rows = App.Rows("SELECT ファイル名 FROM 診断書データ WHERE 患者番号='123456'")
+        Assert.Equal(pdfs(0), rows.Single()("ファイル名").ToString.Replace("\", "/"))
+        Assert.Equal("", strCode)
+    End Sub
+
+    <Fact>
+    Public Sub Preview_Shows_The_Values_And_Saves_Nothing_And_A_Bad_Number_Prints_Nothing()
+        Dim strCaption As String = "", strText As String = ""
+        UI.Expect(Of Form)(Sub(f)
+                               strCaption = f.Text
+                               strText = f.Controls(0).Text
+                               f.Close()
+                           End Sub)
+        UI.Messages.Clear()
+        UI.Run(Sub()
+                   Certificate.Fill("654321", "見本　花子", #9/2/2024#)
+                   App.Main.chkPreview.Checked = True
+                   App.Main.cmdPrint.PerformClick()
+                   Certificate.Fill("12a", "見本　花子", #9/2/2024#)
+                   App.Main.chkPreview.Checked = False
+                   App.Main.cmdPrint.PerformClick()
+                   App.Main.cmdClear.PerformClick()
+               End Sub)
+        Assert.Equal("自陪診断書", strCaption)
+        Assert.Contains("見本　花子", strText)
+        Assert.Contains("R6/9/2", strText)
+        Assert.Empty(App.Rows("SELECT * FROM 診断書データ WHERE 患者番号='654321'"))
+        Assert.Single(UI.Messages)
+    End Sub
+
+End Class
