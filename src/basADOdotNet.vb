@@ -26,15 +26,10 @@ Module basADOdotNet
 
     '------------------------------------------------------------------------------------------------------------------
     ' 設定(iniファイルの Option セクション)
-    Private Function Get_IniPath() As String
-        Dim strKey As String = Application.StartupPath
-        If strKey.EndsWith("\") = False Then strKey = strKey & "\"
-        Return strKey & Get_AppExeName2() & ".ini"
-    End Function
 
     Private Function Get_Ini(ByVal strName As String, ByVal strDefault As String) As String
         Dim strResult As New System.Text.StringBuilder(256)
-        GetPrivateProfileString("Option", strName, strDefault, strResult, strResult.Capacity, Get_IniPath())
+        GetPrivateProfileString("Option", strName, strDefault, strResult, strResult.Capacity, Get_IniFileName())
         Return strResult.ToString
     End Function
 
@@ -58,7 +53,7 @@ Module basADOdotNet
 
     ''' <summary>データベース設定の保存(DBType を含む)</summary>
     Public Function Put_Sys_DB() As Integer
-        Dim strFile As String = Get_IniPath()
+        Dim strFile As String = Get_IniFileName()
         WritePrivateProfileString("Option", "DBType", intDBType.ToString, strFile)
         WritePrivateProfileString("Option", "DBServer", strDBServer, strFile)
         WritePrivateProfileString("Option", "DBName", strDBFilename, strFile)

@@ -22,6 +22,11 @@ Module basCommon
         Return Path.GetFileNameWithoutExtension(System.Reflection.Assembly.GetExecutingAssembly().Location)
     End Function
 
+    ''' <summary>設定ファイル(Get_Sys と同じ、プログラムの横の プログラム名.ini)</summary>
+    Public Function Get_IniFileName() As String
+        Return Application.StartupPath & "\" & Get_AppExeName2() & ".ini"
+    End Function
+
     Public Function Get_CommandLine() As String
         Return Command()
     End Function

@@ -32,13 +32,10 @@ Module basORCA
     Public objORCAPatientZip As Control
     Public objORCAPatientAddress As Control
 
-    Private Function Get_IniName() As String
-        Return Application.StartupPath.TrimEnd("\"c) & "\" & Get_AppExeName2() & ".ini"
-    End Function
 
     Public Function Get_Sys_ORCA2() As Integer
         Dim strResult As New System.Text.StringBuilder(256)
-        Dim strKey As String = Get_IniName()
+        Dim strKey As String = Get_IniFileName()
         GetPrivateProfileString("ORCA", "IPAddress", "", strResult, 256, strKey)
         strORCAIPAddress = strResult.ToString
         GetPrivateProfileString("ORCA", "Port", "5432", strResult, 256, strKey)
@@ -53,7 +50,7 @@ Module basORCA
     End Function
 
     Public Function Put_Sys_ORCA2() As Integer
-        Dim strKey As String = Get_IniName()
+        Dim strKey As String = Get_IniFileName()
         WritePrivateProfileString("ORCA", "IPAddress", strORCAIPAddress, strKey)
         WritePrivateProfileString("ORCA", "Port", strORCAPort, strKey)
         WritePrivateProfileString("ORCA", "DBName", strORCADBName, strKey)

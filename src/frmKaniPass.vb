@@ -21,7 +21,7 @@ Public Class frmKaniPass
     '残りの試用日数(初回起動日はiniファイルに記録)
     Private Function Get_RestDay() As Integer
 
-        Dim strIni As String = Application.StartupPath & "\" & Get_AppExeName2() & ".ini"
+        Dim strIni As String = Get_IniFileName()
         Dim strResult As New System.Text.StringBuilder(256)
         GetPrivateProfileString("KaniPass", "StartDay", "", strResult, 256, strIni)
         If strResult.Length = 0 Then
