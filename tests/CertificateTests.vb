@@ -54,12 +54,12 @@ Public Class CertificateTests
         UI.Run(Sub()
                    App.Main.txtCode.Text = "1101"
                    App.Main.cmdCode.PerformClick()
-                   strName = App.Main.txtName.Text : strByomei = App.Main.txtByomei1.Text
+                   strName = App.Main.txtName.Text & "|" & App.Main.txtBirth.Text : strByomei = App.Main.txtByomei1.Text
                    App.Main.chkPerson.Checked = False
                    App.Main.cmdCode.PerformClick()
                    strKeika = App.Main.txtKeika.Text
                End Sub)
-        Assert.Equal("鈴木　一郎", strName)
+        Assert.Equal("鈴木　一郎|S55/4/1", strName)
         Assert.Equal("", strByomei)
         Assert.Equal("経過0610", strKeika)
 

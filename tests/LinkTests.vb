@@ -52,6 +52,23 @@ Public Class LinkTests
     End Sub
 
     <Fact>
+    Public Sub A_Failed_Download_Is_Reported_And_Keeps_The_Rows()
+        App.Use(0)
+        Dim intBefore As Integer = App.Rows("SELECT * FROM 傷病名マスタ").Count
+        Dim proxy As Net.IWebProxy = Net.WebRequest.DefaultWebProxy
+        Net.WebRequest.DefaultWebProxy = New Net.WebProxy("http://127.0.0.1:9")
+        UI.Messages.Clear()
+        UI.Expect(Of frmGetByomeiMaster)(Sub(f) App.Raise(f, "OnActivated"))
+        Try
+            UI.Run(Sub() App.Main.mnuToolGetByomei.PerformClick())
+        Finally
+            Net.WebRequest.DefaultWebProxy = proxy
+        End Try
+        Assert.StartsWith("エラー発生：", UI.Messages.Single())
+        Assert.Equal(intBefore, App.Rows("SELECT * FROM 傷病名マスタ").Count)
+    End Sub
+
+    <Fact>
     Public Sub Orca_Fetches_Searches_And_Copies_Diagnoses()
         UI.Expect(Of frmORCASetting2_2)(Sub(f)
                                             f.txtIPAddress.Text = "127.0.0.1"
