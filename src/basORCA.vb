@@ -134,6 +134,8 @@ Module basORCA
             strORCAPatientHomeAdd = NpgsqlDataRdr("home_adrs").ToString.Trim
             strORCAPatientHomeAdd2 = NpgsqlDataRdr("home_banti").ToString.Trim
             intRet = 0
+        Else
+            MessageBox.Show("該当する患者がいません。", "患者検索", MessageBoxButtons.OK, MessageBoxIcon.Information)
         End If
         NpgsqlDataRdr.Close()
         Return intRet

@@ -256,6 +256,7 @@ Partial Public Class frmMain
 
             '画面クリア
             intRC = Clear_Field()
+            strPDFFileName = ""
 
         End If
 
@@ -286,6 +287,10 @@ Partial Public Class frmMain
 
         '画面クリア
         intRC = Clear_Field()
+        strPDFFileName = ""
+
+        '登録
+        intWEdit = 0
 
         '患者情報は変更可
         txtCode.Enabled = True

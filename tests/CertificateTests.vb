@@ -63,7 +63,7 @@ Public Class CertificateTests
         Assert.Equal("", strByomei)
         Assert.Equal("経過0610", strKeika)
 
-        ' 修正: pick the 5/1 certificate, change it, 登録 updates that row.
+        ' 修正: pick the 5/1 certificate, change it, 登録 updates that row; the next patient's is a new row.
         UI.Expect(Of frmDataSelect)(Sub(f)
                                         Dim row = f.dgvData.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells(0).Value.ToString.StartsWith("2024/05/01"))
                                         f.dgvData.CurrentCell = row.Cells(0)
@@ -75,12 +75,13 @@ Public Class CertificateTests
                    App.Main.txtKeika.Text = "経過修正"
                    App.Main.cmdSave.PerformClick()
                End Sub)
+        Certificate.Save("1103", "田中　三郎", #6/20/2024#)
         Assert.Equal("経過0501", strKeika)
         Dim rows = App.Rows("SELECT 症状経過 FROM 診断書データ WHERE 患者番号='1101' ORDER BY 作成日")
         Assert.Equal({"経過修正", "経過0610"}, rows.Select(Function(r) r("症状経過").ToString))
+        Assert.Single(App.Rows("SELECT * FROM 診断書データ WHERE 患者番号='1103'"))
 
         ' 参照: double-click 症状経過 offers the patient's latest entry, and the others' in the grid.
-        ' (The patient is recalled first: after 修正 only 前回記録 turns 登録 back to a new row.)
         Dim strOthers As New List(Of String)
         UI.Expect(Of frmSansyoInput)(Sub(f)
                                          strOthers.AddRange(f.dgvData.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(0).Value.ToString))
@@ -88,7 +89,6 @@ Public Class CertificateTests
                                      End Sub)
         UI.Run(Sub()
                    App.Main.txtCode.Text = "1101"
-                   App.Main.cmdCode.PerformClick()
                    App.Raise(App.Main.txtKeika, "OnDoubleClick")
                    strKeika = App.Main.txtKeika.Text
                End Sub)
@@ -140,6 +140,7 @@ Public Class PrintTests
                    App.Main.cmdPrint.PerformClick()
                    strCode = App.Main.txtName.Text
                End Sub)
+        Certificate.Save("123457", "登録　次郎", #9/1/2024#)
         Dim pdfs = Directory.GetFiles(Path.Combine(strFolder, "000123000", "000123400", "000123456"), "診断書-*.pdf")
         Assert.Single(pdfs)
         Dim p = Process.Start(New ProcessStartInfo("pdftotext", """" & pdfs(0) & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True, .StandardOutputEncoding = System.Text.Encoding.UTF8})
@@ -149,6 +150,7 @@ Public Class PrintTests
         Assert.Contains("R6/9/1", strText)
         Dim rows = App.Rows("SELECT ファイル名 FROM 診断書データ WHERE 患者番号='123456'")
         Assert.Equal(pdfs(0), rows.Single()("ファイル名").ToString.Replace("\", "/"))
+        Assert.IsType(Of DBNull)(App.Rows("SELECT ファイル名 FROM 診断書データ WHERE 患者番号='123457'").Single()("ファイル名"))
         Assert.Equal("", strCode)
     End Sub
 

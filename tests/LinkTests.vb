@@ -87,6 +87,7 @@ Public Class LinkTests
                    App.Main.cmdORCA.PerformClick()
                    With App.Main
                        strFetched = String.Join("|", .txtName.Text, .txtKana.Text, .cmbSex.Text, .txtBirth.Text, .txtZip.Text, .txtAddress.Text)
+                       UI.Messages.Clear()
                        .txtCode.Text = "999"
                        .cmdORCA.PerformClick()
                        strUnknown = .txtName.Text
@@ -95,6 +96,7 @@ Public Class LinkTests
         Assert.True(blnShown)
         Assert.Equal("山田　太郎|ヤマダ　タロウ|男|S55/4/1|1000001|東京都千代田区千代田1-1", strFetched)
         Assert.Equal("山田　太郎", strUnknown)
+        Assert.Equal({"該当する患者がいません。"}, UI.Messages)
 
         UI.Expect(Of frmPatientSearchORCA2)(Sub(f)
                                                 f.txtSearch.Text = "サトウ"

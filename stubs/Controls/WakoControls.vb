@@ -66,7 +66,7 @@ End Namespace
 Namespace WakoDateTimePicker
     ''' <summary>
     ''' A DateTimePicker whose Value may be empty: Nothing (or DBNull) clears it and the box shows
-    ''' blank; picking a date fills it again, and the Delete key clears it.
+    ''' blank; opening its calendar or picking a date fills it again, and the Delete key clears it.
     ''' </summary>
     Public Class WakoDateTimePicker
         Inherits DateTimePicker
@@ -114,7 +114,8 @@ Namespace WakoDateTimePicker
             End Set
         End Property
 
-        Private Sub Fill()
+        ' Mono raises DropDown without OnDropDown, and never CloseUp.
+        Private Sub Fill() Handles MyBase.DropDown
             blnEmpty = False
             MyBase.Format = fmtShown
         End Sub
@@ -122,11 +123,6 @@ Namespace WakoDateTimePicker
         Protected Overrides Sub OnValueChanged(ByVal e As EventArgs)
             If Not blnSetting Then Fill()
             MyBase.OnValueChanged(e)
-        End Sub
-
-        Protected Overrides Sub OnCloseUp(ByVal e As EventArgs)
-            Fill()
-            MyBase.OnCloseUp(e)
         End Sub
 
         Protected Overrides Sub OnKeyDown(ByVal e As KeyEventArgs)
