@@ -71,9 +71,9 @@ Module basShindansyo_Jibai
 
                 If basADOdotNet.sqlDataRdr IsNot Nothing AndAlso basADOdotNet.sqlDataRdr.HasRows Then
                     While basADOdotNet.sqlDataRdr.Read()
-                        ' Names fill slots 1 to 20 and slot 0 stays empty; a 21st name throws, and
-                        ' the Catch below shows the message.
+                        ' Names fill slots from 1 on and slot 0 stays empty; the array grows past slot 20.
                         intCnt = intCnt + 1
+                        If intCnt > UBound(strDoctorName) Then ReDim Preserve strDoctorName(intCnt)
                         strDoctorName(intCnt) = basADOdotNet.sqlDataRdr.Item("医師名").ToString.Trim
                         ' Lets the window repaint while rows are being read.
                         System.Windows.Forms.Application.DoEvents()
@@ -92,6 +92,7 @@ Module basShindansyo_Jibai
                     While basADOdotNet.SqlCeResultSet.Read()
 
                         intCnt = intCnt + 1
+                        If intCnt > UBound(strDoctorName) Then ReDim Preserve strDoctorName(intCnt)
 
                         strDoctorName(intCnt) = basADOdotNet.SqlCeResultSet.Item("医師名").ToString.Trim
                         System.Windows.Forms.Application.DoEvents()
@@ -107,6 +108,8 @@ Module basShindansyo_Jibai
 
         Catch ex As Exception
             MessageBox.Show(ex.Message)
+            ' Closes the reader and the connection that a read failing partway left open.
+            If intDBType = 1 Then DB_Close_SQL() Else DB_Close_Compact()
         End Try
 
         ' Reached even after an error, since the Catch does not rethrow.

@@ -101,12 +101,12 @@ Public Class frmDataSelect
                         sRow = sRow + 1
                         .Rows.Add()
                         ' A midnight time part is dropped so only the date shows.
-                        .Rows(sRow).Cells(0).Value = sqlDataRdr.Item("作成日").ToString().Replace("0:00:00", "").Trim()
-                        .Rows(sRow).Cells(1).Value = sqlDataRdr.Item("診断日").ToString().Replace("0:00:00", "").Trim()
+                        .Rows(sRow).Cells(0).Value = sqlDataRdr.Item("作成日").ToString().Replace(" 0:00:00", "").Trim()
+                        .Rows(sRow).Cells(1).Value = sqlDataRdr.Item("診断日").ToString().Replace(" 0:00:00", "").Trim()
                         .Rows(sRow).Cells(2).Value = sqlDataRdr.Item("医師名").ToString().Trim()
                         .Rows(sRow).Cells(3).Value = sqlDataRdr.Item("傷病名1").ToString().Trim()
-                        .Rows(sRow).Cells(4).Value = sqlDataRdr.Item("開始日1").ToString().Replace("0:00:00", "").Trim()
-                        .Rows(sRow).Cells(5).Value = sqlDataRdr.Item("終了日1").ToString().Replace("0:00:00", "").Trim()
+                        .Rows(sRow).Cells(4).Value = sqlDataRdr.Item("開始日1").ToString().Replace(" 0:00:00", "").Trim()
+                        .Rows(sRow).Cells(5).Value = sqlDataRdr.Item("終了日1").ToString().Replace(" 0:00:00", "").Trim()
                         .Rows(sRow).Cells(6).Value = sqlDataRdr.Item("見込み1").ToString().Trim()
 
                         sCols = sCols + 1
@@ -172,12 +172,12 @@ Public Class frmDataSelect
                     While (SqlCeResultSet.Read())
                         sRow = sRow + 1
                         .Rows.Add()
-                        .Rows(sRow).Cells(0).Value = SqlCeResultSet.Item("作成日").ToString().Replace("0:00:00", "").Trim()
-                        .Rows(sRow).Cells(1).Value = SqlCeResultSet.Item("診断日").ToString().Replace("0:00:00", "").Trim()
+                        .Rows(sRow).Cells(0).Value = SqlCeResultSet.Item("作成日").ToString().Replace(" 0:00:00", "").Trim()
+                        .Rows(sRow).Cells(1).Value = SqlCeResultSet.Item("診断日").ToString().Replace(" 0:00:00", "").Trim()
                         .Rows(sRow).Cells(2).Value = SqlCeResultSet.Item("医師名").ToString().Trim()
                         .Rows(sRow).Cells(3).Value = SqlCeResultSet.Item("傷病名1").ToString().Trim()
-                        .Rows(sRow).Cells(4).Value = SqlCeResultSet.Item("開始日1").ToString().Replace("0:00:00", "").Trim()
-                        .Rows(sRow).Cells(5).Value = SqlCeResultSet.Item("終了日1").ToString().Replace("0:00:00", "").Trim()
+                        .Rows(sRow).Cells(4).Value = SqlCeResultSet.Item("開始日1").ToString().Replace(" 0:00:00", "").Trim()
+                        .Rows(sRow).Cells(5).Value = SqlCeResultSet.Item("終了日1").ToString().Replace(" 0:00:00", "").Trim()
                         .Rows(sRow).Cells(6).Value = SqlCeResultSet.Item("見込み1").ToString().Trim()
 
                         sCols = sCols + 1

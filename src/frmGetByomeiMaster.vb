@@ -87,14 +87,14 @@ Public Class frmGetByomeiMaster
                 Else
                     lngRTN = Byomei_Data_Put_Compact(strMasterFileLZH)
                 End If
+                Cursor.Current = Cursors.Default
+                '終了
+                MessageBox.Show("終了しました。", "傷病名マスタ取得", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
             Else
                 Cursor.Current = Cursors.Default
                 MessageBox.Show("解凍できませんでした。", "解凍エラー", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             End If
-            Cursor.Current = Cursors.Default
-            '終了
-            MessageBox.Show("終了しました。", "傷病名マスタ取得", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
         Else
             Cursor.Current = Cursors.Default
@@ -126,36 +126,36 @@ Public Class frmGetByomeiMaster
         lngWCount = 0
         '件数
 
-        Dim MyFile As New FileIO.TextFieldParser(strWFile, System.Text.Encoding.GetEncoding("Shift_JIS"))
-        MyFile.TextFieldType = FileIO.FieldType.Delimited
-        MyFile.SetDelimiters(",")
+        Using MyFile As New FileIO.TextFieldParser(strWFile, System.Text.Encoding.GetEncoding("Shift_JIS"))
+            MyFile.TextFieldType = FileIO.FieldType.Delimited
+            MyFile.SetDelimiters(",")
 
-        lngRTN = DB_Open_SQL()
+            lngRTN = DB_Open_SQL()
 
-        Dim strDeleteSQL As String
-        strDeleteSQL = "DELETE FROM 傷病名マスタ WHERE 区分='B'"
-        lngRTN = Execute_Query(strDeleteSQL, 0)
+            Dim strDeleteSQL As String
+            strDeleteSQL = "DELETE FROM 傷病名マスタ WHERE 区分='B'"
+            lngRTN = Execute_Query(strDeleteSQL, 0)
 
-        strSQL = "INSERT INTO 傷病名マスタ (コード,区分,名称,カナ名称,単独使用禁止) VALUES ("
+            strSQL = "INSERT INTO 傷病名マスタ (コード,区分,名称,カナ名称,単独使用禁止) VALUES ("
 
-        Do While Not MyFile.EndOfData
+            Do While Not MyFile.EndOfData
 
-            strFields = MyFile.ReadFields()
-            lngWCount = lngWCount + 1
-            Me.lbCount.Text = lngWCount.ToString
+                strFields = MyFile.ReadFields()
+                lngWCount = lngWCount + 1
+                Me.lbCount.Text = lngWCount.ToString
 
-            If Not strFields(3).Length = 0 Then
+                If Not strFields(3).Length = 0 Then
 
-                strWFieldValues = "'" & Replace(strFields(2), "'", "''") & "','" & Replace(strFields(1), "'", "''") & "','" & Replace(strFields(5), "'", "''") & "','" & Replace(strFields(9), "'", "''") & "','" & Replace(strFields(19), "'", "''") & "'"
+                    strWFieldValues = "'" & Replace(strFields(2), "'", "''") & "','" & Replace(strFields(1), "'", "''") & "','" & Replace(strFields(5), "'", "''") & "','" & Replace(strFields(9), "'", "''") & "','" & Replace(strFields(19), "'", "''") & "'"
 
-                lngRTN = Execute_Query(strSQL & strWFieldValues & ")", 0)
+                    lngRTN = Execute_Query(strSQL & strWFieldValues & ")", 0)
 
-            End If
+                End If
 
-            Application.DoEvents()
+                Application.DoEvents()
 
-        Loop
-        MyFile.Close()
+            Loop
+        End Using
 
         lngRTN = DB_Close_SQL()
 
@@ -184,37 +184,37 @@ Public Class frmGetByomeiMaster
         lngWCount = 0
         '件数
 
-        Dim MyFile As New FileIO.TextFieldParser(strWFile, System.Text.Encoding.GetEncoding("Shift_JIS"))
-        MyFile.TextFieldType = FileIO.FieldType.Delimited
-        MyFile.SetDelimiters(",")
+        Using MyFile As New FileIO.TextFieldParser(strWFile, System.Text.Encoding.GetEncoding("Shift_JIS"))
+            MyFile.TextFieldType = FileIO.FieldType.Delimited
+            MyFile.SetDelimiters(",")
 
-        lngRTN = DB_Open_Compact()
+            lngRTN = DB_Open_Compact()
 
-        Dim strDeleteSQL As String
-        strDeleteSQL = "DELETE FROM 傷病名マスタ WHERE 区分='B'"
+            Dim strDeleteSQL As String
+            strDeleteSQL = "DELETE FROM 傷病名マスタ WHERE 区分='B'"
 
-        lngRTN = Execute_Query_Compact2(strDeleteSQL, 0)
+            lngRTN = Execute_Query_Compact2(strDeleteSQL, 0)
 
-        strSQL = "INSERT INTO 傷病名マスタ (コード,区分,名称,カナ名称,単独使用禁止) VALUES ("
+            strSQL = "INSERT INTO 傷病名マスタ (コード,区分,名称,カナ名称,単独使用禁止) VALUES ("
 
-        Do While Not MyFile.EndOfData
+            Do While Not MyFile.EndOfData
 
-            strFields = MyFile.ReadFields()
-            lngWCount = lngWCount + 1
-            Me.lbCount.Text = lngWCount.ToString
+                strFields = MyFile.ReadFields()
+                lngWCount = lngWCount + 1
+                Me.lbCount.Text = lngWCount.ToString
 
-            If Not strFields(3).Length = 0 Then
+                If Not strFields(3).Length = 0 Then
 
-                strWFieldValues = "'" & Replace(strFields(2), "'", "''") & "','" & Replace(strFields(1), "'", "''") & "','" & Replace(strFields(5), "'", "''") & "','" & Replace(strFields(9), "'", "''") & "','" & Replace(strFields(19), "'", "''") & "'"
+                    strWFieldValues = "'" & Replace(strFields(2), "'", "''") & "','" & Replace(strFields(1), "'", "''") & "','" & Replace(strFields(5), "'", "''") & "','" & Replace(strFields(9), "'", "''") & "','" & Replace(strFields(19), "'", "''") & "'"
 
-                lngRTN = Execute_Query_Compact2(strSQL & strWFieldValues & ")", 0)
+                    lngRTN = Execute_Query_Compact2(strSQL & strWFieldValues & ")", 0)
 
-            End If
+                End If
 
-            Application.DoEvents()
+                Application.DoEvents()
 
-        Loop
-        MyFile.Close()
+            Loop
+        End Using
 
         lngRTN = DB_Close_Compact()
 

@@ -253,10 +253,21 @@ Partial Public Class frmMain
             Else
                 intRC = Update_Data()
             End If
+            If intRC = -1 Then
+                Cursor.Current = Cursors.Default
+                Exit Sub
+            End If
 
             '画面クリア
             intRC = Clear_Field()
             strPDFFileName = ""
+
+            '登録
+            intWEdit = 0
+
+            '患者情報は変更可
+            txtCode.Enabled = True
+            txtSakuseiDay.Enabled = True
 
         End If
 
@@ -283,6 +294,10 @@ Partial Public Class frmMain
             intRC = Save_Data()
         Else
             intRC = Update_Data()
+        End If
+        If intRC = -1 Then
+            Cursor.Current = Cursors.Default
+            Exit Sub
         End If
 
         '画面クリア
@@ -468,7 +483,7 @@ Partial Public Class frmMain
             End If
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "エラー発生", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try
 
     End Sub
@@ -636,14 +651,14 @@ Partial Public Class frmMain
 
             End If
 
-            If Not (txtNday1.Value Is Nothing) AndAlso txtNday2.Value Is Nothing Then
+            If (txtNday1.Value Is Nothing) <> (txtNday2.Value Is Nothing) Then
 
                 MessageBox.Show("入院期間はどちらも指定して下さい。", "入力チェック", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 Exit Function
 
             End If
 
-            If Not (txtGDay1.Value Is Nothing) AndAlso txtGDay2.Value Is Nothing Then
+            If (txtGDay1.Value Is Nothing) <> (txtGDay2.Value Is Nothing) Then
 
                 MessageBox.Show("通院期間はどちらも指定して下さい。", "入力チェック", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 Exit Function

@@ -56,10 +56,7 @@ Partial Public Class frmMain
                 If strSaveForder.Length > 0 Then
                     ' The file name carries a timestamp, so each print adds a new PDF to the
                     ' patient folder instead of reusing one name.
-                    stPdfFile = strSaveForder & "\診断書" & "-" & Date.Now.ToString("yyyyMMdd-hhmmss") & ".pdf"
-                    ' Save_Data stores strPDFFileName in the ファイル名 column. It is set here whenever
-                    ' a save folder is configured, before any output happens.
-                    strPDFFileName = stPdfFile
+                    stPdfFile = strSaveForder & "\診断書" & "-" & Date.Now.ToString("yyyyMMdd-HHmmss") & ".pdf"
                 End If
 
                 strPrintFileName = Get_AppPath2() & "\診断書.xls"
@@ -274,11 +271,14 @@ Partial Public Class frmMain
                         ' The folder chain has to exist before FileStream opens a file inside it.
                         ' Otherwise opening the file throws DirectoryNotFoundException.
                         x = Create_Forder(strSaveForder)
-                        Dim pdfFs = New System.IO.FileStream(stPdfFile, FileMode.OpenOrCreate)
-                        .Out.PDF(pdfFs)
-                        ' The stream is closed so the PDF is flushed and released for other
-                        ' readers.
-                        pdfFs.Close()
+                        ' Using closes the stream, so the PDF is flushed and released for other
+                        ' readers, also when writing it fails.
+                        Using pdfFs = New System.IO.FileStream(stPdfFile, FileMode.Create)
+                            .Out.PDF(pdfFs)
+                        End Using
+                        ' Save_Data stores strPDFFileName in the ファイル名 column, so it names only a
+                        ' PDF that was written.
+                        strPDFFileName = stPdfFile
                     End If
                 End If
             End With
@@ -531,7 +531,7 @@ Partial Public Class frmMain
                 SQL2 = SQL2 & ",'" & Escape_SQL(cmbTenki.Text) & "'"
             End If
 
-            ' This links the record to the PDF path prepared by the last Print_Start run.
+            ' This links the record to the PDF written by the last Print_Start run.
             If strPDFFileName.Length > 0 Then
                 SQL1 = SQL1 & ",ファイル名"
                 SQL2 = SQL2 & ",'" & Escape_SQL(strPDFFileName) & "'"
@@ -554,6 +554,7 @@ Partial Public Class frmMain
 
         Catch ex As Exception
             MessageBox.Show(ex.Message, "エラー発生", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Save_Data = -1
         End Try
     End Function
 

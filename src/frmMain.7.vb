@@ -302,11 +302,10 @@ Partial Public Class frmMain
             ' the error is shown.
             Cursor.Current = Cursors.Default
             MessageBox.Show(ex.Message, "エラー発生", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            flgSQLopen = -1
 
         End Try
 
-        ' Returns 0 if the exception came before any database call, because flgSQLopen is never
-        ' assigned in that case.
         Return flgSQLopen
     End Function
 

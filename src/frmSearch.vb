@@ -4,6 +4,10 @@ Option Explicit On
 Imports System.IO
 
 Public Class frmSearch
+    ' True while a loader fills the grid. Its DoEvents lets other clicks through, and a search or
+    ' delete then would clear the grid and the reader under it.
+    Private blnFilling As Boolean
+
     Private Sub cmdClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdClose.Click
 
         Me.Close()
@@ -25,7 +29,7 @@ Public Class frmSearch
             Dim strSQL As String
             Dim strWhere As String
 
-            If dgvData.Rows.Count = 0 Then
+            If blnFilling OrElse dgvData.Rows.Count = 0 Then
                 Exit Sub
             End If
 
@@ -59,20 +63,22 @@ Public Class frmSearch
                     '削除
                     intRtn = Execute_Query(strSQL & strWhere, 0)
                     'SQLサーバークローズ
-                    intRtn = DB_Close_SQL()
+                    DB_Close_SQL()
                 Else
                     'SQLサーバーへ接続
                     intRtn = DB_Open_Compact()
                     '削除
                     intRtn = Execute_Query_Compact(strSQL & strWhere, 0)
                     'SQLサーバークローズ
-                    intRtn = DB_Close_Compact()
+                    DB_Close_Compact()
                 End If
+                ' A failed delete has shown its message; the file and the grid row stay.
+                If intRtn = -1 Then Exit Sub
 
                 '作成済みファイルを削除
                 If File_Found(strFName) = True Then
                     ' The database row is deleted before the file and the grid row. If the delete
-                    ' call throws, the file and the grid row are left as they were.
+                    ' fails, the file and the grid row are left as they were.
                     File.Delete(strFName)
                 End If
 
@@ -88,6 +94,11 @@ Public Class frmSearch
             End If
 
         Catch ex As Exception
+
+            MessageBox.Show(ex.Message, _
+                    "エラー発生", _
+                     MessageBoxButtons.OK, _
+                      MessageBoxIcon.Warning)
 
         End Try
 
@@ -157,9 +168,7 @@ Public Class frmSearch
             End If
 
 
-            ' "hh" is the 12-hour hour. For example, 15:04:05 and 03:04:05 on the same day both
-            ' give "-030405".
-            strFileName = "自賠責診断書データ-" & Date.Now.ToString("yyyyMMdd-hhmmss") & ".csv"
+            strFileName = "自賠責診断書データ-" & Date.Now.ToString("yyyyMMdd-HHmmss") & ".csv"
             ' An empty name from the save dialog skips the export without a message.
             strCSVFName = Get_FileName(strFileName, Get_AppPath2, "CSVファイル(*.csv)|*.csv|すべてのファイル(*.*)|*.*", "保存ファイル名")
             If strCSVFName.Length > 0 Then
@@ -197,6 +206,8 @@ Public Class frmSearch
         Dim WHERE As String
 
         Dim intWCnt As Integer
+
+        If blnFilling Then Exit Sub
 
         WHERE = ""
         intWCnt = 0
@@ -270,6 +281,7 @@ Public Class frmSearch
 
         ' Loads the grid through the loader that matches the database type. Set_Data and
         ' Set_Data_Compact clear the grid first.
+        blnFilling = True
         If intDBType = 1 Then
             'SQLサーバーへ接続
             intRtn = DB_Open_SQL()
@@ -285,6 +297,7 @@ Public Class frmSearch
             'SQLサーバークローズ
             intRtn = DB_Close_Compact()
         End If
+        blnFilling = False
 
     End Sub
 

@@ -28,6 +28,7 @@ Public Class CertificateTests
             {"生年月日の入力形式が誤りです。", Sub() App.Main.txtBirth.Text = "abc"},
             {"傷病名１の病名・開始日のいずれかが指定されていません。", Sub() App.Main.txtSDay1.Value = Nothing},
             {"入院期間はどちらも指定して下さい。", Sub() App.Main.txtNday1.Value = #5/2/2024#},
+            {"通院期間はどちらも指定して下さい。", Sub() App.Main.txtGDay1.Value = Nothing},
             {"診断日、作成日か医師名が指定されていません。", Sub() App.Main.cmbDoctor.Text = ""}}
         For Each c In cases
             UI.Messages.Clear()
@@ -94,6 +95,16 @@ Public Class CertificateTests
                End Sub)
         Assert.Equal("経過0610", strKeika)
         Assert.Contains("経過0520", strOthers)
+
+        ' 修正 → 印刷 leaves edit mode too: the next patient's certificate is a new row.
+        UI.Expect(Of frmDataSelect)(Sub(f) f.cmdOk.PerformClick())
+        UI.Run(Sub()
+                   App.Main.cmdEdit.PerformClick()
+                   App.Main.chkPreview.Checked = False
+                   App.Main.cmdPrint.PerformClick()
+               End Sub)
+        Certificate.Save("1104", "高橋　四郎", #6/25/2024#)
+        Assert.Single(App.Rows("SELECT * FROM 診断書データ WHERE 患者番号='1104'"))
     End Sub
 
     <Fact>
@@ -163,10 +174,14 @@ Public Class PrintTests
                                f.Close()
                            End Sub)
         UI.Messages.Clear()
+        strSaveForderName = Path.Combine(Path.GetTempPath(), "jibai-preview")
         UI.Run(Sub()
                    Certificate.Fill("654321", "見本　花子", #9/2/2024#)
                    App.Main.chkPreview.Checked = True
                    App.Main.cmdPrint.PerformClick()
+                   ' 登録 after a preview links no PDF: none was written.
+                   App.Main.txtCode.Text = "654322"
+                   App.Main.cmdSave.PerformClick()
                    Certificate.Fill("12a", "見本　花子", #9/2/2024#)
                    App.Main.chkPreview.Checked = False
                    App.Main.cmdPrint.PerformClick()
@@ -176,6 +191,7 @@ Public Class PrintTests
         Assert.Contains("見本　花子", strText)
         Assert.Contains("R6/9/2", strText)
         Assert.Empty(App.Rows("SELECT * FROM 診断書データ WHERE 患者番号='654321'"))
+        Assert.IsType(Of DBNull)(App.Rows("SELECT ファイル名 FROM 診断書データ WHERE 患者番号='654322'").Single()("ファイル名"))
         Assert.Single(UI.Messages)
     End Sub
 

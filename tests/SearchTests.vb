@@ -36,6 +36,13 @@ Public Class SearchTests
                                                               End Sub).OrderBy(Function(s) s))
         Assert.Contains("2003/別名　三郎", Search(Sub(f) f.txtSByomei.Text = "頚椎"))
         Assert.Empty(Search(Sub(f) f.txtSByomei.Text = "該当なし"))
+        ' A second click on 検索 while the grid fills is ignored.
+        UI.Messages.Clear()
+        Assert.Equal(3, Search(Sub(f)
+                                   f.cmbDoctor.Text = "検索医師"
+                                   f.BeginInvoke(New MethodInvoker(AddressOf f.cmdSearch.PerformClick))
+                               End Sub).Count)
+        Assert.Empty(UI.Messages)
     End Sub
 
     <Fact>
@@ -64,10 +71,43 @@ Public Class SearchTests
     <Theory, InlineData(0), InlineData(1)>
     Public Sub The_Next_Start_Lists_The_Doctors(ByVal intEngine As Integer)
         App.Use(intEngine)
-        Certificate.Save("2201", "医師　確認", #7/3/2024#, "医師Z")
+        ' More than the 20 names the list first holds.
+        Dim names = Enumerable.Range(1, 21).Select(Function(i) "医師Z" & i).ToList()
+        For Each strDoctor In names
+            Certificate.Save("2201", "医師　確認", #7/3/2024#, strDoctor)
+        Next
         Dim intCount As Integer = 0
         UI.Run(Sub() intCount = Get_Doctor())
-        Assert.Contains("医師Z", strDoctorName.Take(intCount + 1))
+        Assert.Empty(names.Except(strDoctorName.Take(intCount + 1)))
+    End Sub
+
+    <Fact>
+    Public Sub A_Database_Out_Of_Reach_Keeps_The_Entry_And_The_Row()
+        App.Use(0)
+        Certificate.Save("2301", "削除　不可", #7/4/2024#)
+        Dim strCn As String = strConnectionStringCE
+        Dim intRows As Integer = -1
+        Dim strName As String = ""
+        UI.Messages.Clear()
+        Try
+            Search(Sub(f) f.txtSCode.Text = "2301", Sub(f)
+                                                         strConnectionStringCE = "Data Source=" & Path.Combine(App.Folder, "none", "x.sdf")
+                                                         f.cmdDelete.PerformClick()
+                                                         intRows = f.dgvData.Rows.Count
+                                                     End Sub)
+            UI.Run(Sub()
+                       Certificate.Fill("2302", "登録　不可", #7/4/2024#)
+                       App.Main.cmdSave.PerformClick()
+                       strName = App.Main.txtName.Text
+                       App.Main.cmdClear.PerformClick()
+                   End Sub)
+        Finally
+            strConnectionStringCE = strCn
+        End Try
+        Assert.Equal(1, intRows)
+        Assert.DoesNotContain("削除しました。", UI.Messages)
+        Assert.Equal("登録　不可", strName)
+        Assert.Single(App.Rows("SELECT * FROM 診断書データ WHERE 患者番号='2301'"))
     End Sub
 
 End Class

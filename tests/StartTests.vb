@@ -48,6 +48,24 @@ Public Class DialogTests
     End Sub
 
     <Fact>
+    Public Sub A_Setting_That_Cannot_Be_Read_Is_Reported_At_Start()
+        Dim strIni As String = File.ReadAllText(App.IniFile)
+        WritePrivateProfileString("Option", "DBType", "x", App.IniFile)
+        UI.Messages.Clear()
+        UI.Expect(Of frmKaniPass)(Sub(f) f.cmdTrial.PerformClick())
+        Try
+            UI.Run(Sub()
+                       Using f As New frmMain
+                           f.Show()
+                       End Using
+                   End Sub)
+        Finally
+            File.WriteAllText(App.IniFile, strIni)
+        End Try
+        Assert.Single(UI.Messages)
+    End Sub
+
+    <Fact>
     Public Sub Options_Are_Kept_For_The_Next_Start()
         UI.Expect(Of frmOption)(Sub(f)
                                     f.txtSaveForder.Text = "/tmp/jibai-pdf"

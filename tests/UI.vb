@@ -74,7 +74,8 @@ Public Module UI
 
     Private Sub Answer_Dialogs(ByVal sender As Object, ByVal e As EventArgs)
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-            If Not f.Visible OrElse f.Modal = False Then Continue For
+            ' A Load that calls DoEvents lets ticks in before it ends: count a dialog only once it is shown.
+            If Not f.Visible OrElse f.Modal = False OrElse Not CBool(GetType(Form).GetField("shown_raised", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)) Then Continue For
             ' A dialog is answered on the third tick it is seen, once its Load has filled it.
             Dim intTicks As Integer = 0
             seen.TryGetValue(f, intTicks)
