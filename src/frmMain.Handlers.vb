@@ -5,7 +5,7 @@ Imports System.IO
 Imports System.Data.SqlClient
 Imports System.Data.SqlServerCe
 Imports VB = Microsoft.VisualBasic
-Imports VBReportCtrl
+Imports VBReport.XlsReportCtrl
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 

@@ -158,8 +158,3 @@ Namespace VBReport.XlsReportCtrl
         End Function
     End Class
 End Namespace
-
-Namespace VBReportCtrl
-    Friend Class Placeholder
-    End Class
-End Namespace
