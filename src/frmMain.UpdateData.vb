@@ -19,55 +19,55 @@ Partial Public Class frmMain
         Dim strBirthDay As String
         Dim strZip As String
         Dim strAddress As String
-        Dim strKyufuT As String
+        Dim strSyoken As String
 
         Dim strSyobyoName As String
         Dim strKaisiDay As String
         Dim strKanryoDay As String
-        Dim strTourokuDay As String
+        Dim strKanryoDay4 As String
         Dim strJyusyoDay As String
         Dim strKeikaNaiyou As String
-        Dim strHassyouTime As String
-        Dim strHassyouTimeF As String
-        Dim strTetugaku As String
-        Dim strNinkaDay As String
-        Dim strKakuninDay As String
+        Dim strIshiki As String
+        Dim strKiouUmu As String
+        Dim strMikomi As String
+        Dim strKoisyoUmu As String
+        Dim strShindanDay As String
 
-        Dim strNLast As String
-        Dim strSeiki As String
-
-        Dim strNStart As String
         Dim strNEnd As String
+        Dim strGEnd As String
+
         Dim strNNisu As String
         Dim strGNisu As String
-        Dim strFukuyou1 As String
-        Dim strFukuyou2 As String
-        Dim strFukuyou3 As String
-        Dim strFukuyou4 As String
-        Dim strFukuyou5 As String
-        Dim strFukuyou6 As String
-        Dim strFukuyou7 As String
-        Dim strFukuyou8 As String
-        Dim strFukuyou9 As String
-        Dim strFukuyou10 As String
-        Dim strKotei As String
-        Dim strGNaiyou As String
-        Dim strKoukiKen As String
-        Dim strTimeMail As String
-        Dim strTimeMF As String
-        Dim strKennkaranoR As String
-        Dim strKennkaMF As String
+        Dim strGipsStart As String
+        Dim strGipsEnd As String
+        Dim strSyobyoName2 As String
+        Dim strKaisiDay2 As String
+        Dim strKanryoDay2 As String
+        Dim strMikomi2 As String
+        Dim strSyobyoName3 As String
+        Dim strKaisiDay3 As String
+        Dim strKanryoDay3 As String
+        Dim strMikomi3 As String
+        Dim strSyobyoName4 As String
+        Dim strKaisiDay4 As String
+        Dim strMikomi4 As String
+        Dim strSyobyoName5 As String
+        Dim strKaisiDay5 As String
+        Dim strKanryoDay5 As String
+        Dim strMikomi5 As String
+        Dim strTeido As String
+        Dim strKeizoku As String
         Dim strKiou As String
-        Dim strIsidousyaKofuID As String
-        Dim strIsidousyaID As String
-        Dim strSubeki As String
-        Dim strSDay1 As String
-        Dim strMFSta As String
-        Dim strMFEnd As String
-        Dim strSDay2 As String
-        Dim strSDay3 As String
-        Dim strSDay4 As String
-        Dim strSDay5 As String
+        Dim strNStart As String
+        Dim strGStart As String
+        Dim strNisu As String
+        Dim strKotei As String
+        Dim strKangoStart As String
+        Dim strKangoEnd As String
+        Dim strKNisu As String
+        Dim strRiyu As String
+        Dim strTenki As String
+        Dim strFileName As String
 
         Dim strWHERE As String
         Dim strSQL As String
@@ -82,52 +82,52 @@ Partial Public Class frmMain
         strBirthDay = "NULL"
         strZip = "NULL"
         strAddress = "NULL"
-        strKyufuT = "NULL"
+        strSyoken = "NULL"
         strSyobyoName = "NULL"
         strKaisiDay = "NULL"
         strKanryoDay = "NULL"
-        strTourokuDay = "NULL"
+        strKanryoDay4 = "NULL"
         strJyusyoDay = "NULL"
         strKeikaNaiyou = "NULL"
-        strHassyouTime = "NULL"
-        strHassyouTimeF = "NULL"
-        strTetugaku = "NULL"
-        strNinkaDay = "NULL"
-        strKakuninDay = "NULL"
-        strSeiki = "NULL"
-        strNStart = "NULL"
-        strNEnd = "NULL"
+        strIshiki = "NULL"
+        strKiouUmu = "NULL"
+        strMikomi = "NULL"
+        strKoisyoUmu = "NULL"
+        strShindanDay = "NULL"
+        strGEnd = "NULL"
         strNNisu = "NULL"
         strGNisu = "NULL"
-        strFukuyou1 = "NULL"
-        strFukuyou2 = "NULL"
-        strFukuyou3 = "NULL"
-        strFukuyou4 = "NULL"
-        strFukuyou5 = "NULL"
-        strFukuyou6 = "NULL"
-        strFukuyou7 = "NULL"
-        strFukuyou8 = "NULL"
-        strFukuyou9 = "NULL"
-        strFukuyou10 = "NULL"
-        strKotei = "NULL"
-        strGNaiyou = "NULL"
-        strKoukiKen = "NULL"
-        strTimeMail = "NULL"
-        strTimeMF = "NULL"
-        strKennkaranoR = "NULL"
-        strKennkaMF = "NULL"
+        strGipsStart = "NULL"
+        strGipsEnd = "NULL"
+        strSyobyoName2 = "NULL"
+        strKaisiDay2 = "NULL"
+        strKanryoDay2 = "NULL"
+        strMikomi2 = "NULL"
+        strSyobyoName3 = "NULL"
+        strKaisiDay3 = "NULL"
+        strKanryoDay3 = "NULL"
+        strMikomi3 = "NULL"
+        strSyobyoName4 = "NULL"
+        strKaisiDay4 = "NULL"
+        strMikomi4 = "NULL"
+        strSyobyoName5 = "NULL"
+        strKaisiDay5 = "NULL"
+        strKanryoDay5 = "NULL"
+        strMikomi5 = "NULL"
+        strTeido = "NULL"
+        strKeizoku = "NULL"
         strKiou = "NULL"
-        strIsidousyaKofuID = "NULL"
-        strNLast = "NULL"
-        strIsidousyaID = "NULL"
-        strSubeki = "NULL"
-        strSDay1 = "NULL"
-        strMFSta = "NULL"
-        strMFEnd = "NULL"
-        strSDay2 = "NULL"
-        strSDay3 = "NULL"
-        strSDay4 = "NULL"
-        strSDay5 = "NULL"
+        strNStart = "NULL"
+        strNEnd = "NULL"
+        strGStart = "NULL"
+        strNisu = "NULL"
+        strKotei = "NULL"
+        strKangoStart = "NULL"
+        strKangoEnd = "NULL"
+        strKNisu = "NULL"
+        strRiyu = "NULL"
+        strTenki = "NULL"
+        strFileName = "NULL"
 
         ' Date.Parse throws on an empty or unreadable birth date, so the Catch below runs and no
         ' UPDATE is sent. The other fields are never saved without a valid birth date.
@@ -154,52 +154,52 @@ Partial Public Class frmMain
             '終了日
             If Not String.IsNullOrEmpty(txtEDay1.Value) Then strKanryoDay = "'" & txtEDay1.Text.Trim() & "'"
             '見込み
-            If cmbMikomi1.Text.Length > 0 Then strTetugaku = "'" & cmbMikomi1.Text.Replace("'", "''") & "'"
+            If cmbMikomi1.Text.Length > 0 Then strMikomi = "'" & cmbMikomi1.Text.Replace("'", "''") & "'"
             '受傷日
             If Not String.IsNullOrEmpty(txtJyusyoDay.Value) Then strJyusyoDay = "'" & txtJyusyoDay.Text.Trim() & "'"
             '症状経過
             If txtKeika.Text.Length > 0 Then strKeikaNaiyou = "'" & txtKeika.Text.Replace("'", "''") & "'"
             '意識障害
-            If cmbIshiki.Text.Length > 0 Then strHassyouTime = "'" & cmbIshiki.Text.Replace("'", "''") & "'"
+            If cmbIshiki.Text.Length > 0 Then strIshiki = "'" & cmbIshiki.Text.Replace("'", "''") & "'"
             '既往症有無
-            If cmbKiou.Text.Length > 0 Then strHassyouTimeF = "'" & cmbKiou.Text.Replace("'", "''") & "'"
+            If cmbKiou.Text.Length > 0 Then strKiouUmu = "'" & cmbKiou.Text.Replace("'", "''") & "'"
             '後遺症有無
-            If cmbKoisyo.Text.Length > 0 Then strNinkaDay = "'" & cmbKoisyo.Text.Replace("'", "''") & "'"
+            If cmbKoisyo.Text.Length > 0 Then strKoisyoUmu = "'" & cmbKoisyo.Text.Replace("'", "''") & "'"
             '診断日
-            If Not String.IsNullOrEmpty(txtShindanDay.Value) Then strKakuninDay = "'" & txtShindanDay.Text.Trim() & "'"
+            If Not String.IsNullOrEmpty(txtShindanDay.Value) Then strShindanDay = "'" & txtShindanDay.Text.Trim() & "'"
 
             '傷病名２
             If txtByomei2.Text.Length > 0 Then
                 ' Slot 2 is written only when its injury name is filled. With the name blank, its
                 ' dates and outlook are stored as NULL even if they were entered. Slots 3 to 5
                 ' follow the same rule, but slot 1 is always written.
-                strFukuyou1 = "'" & txtByomei2.Text.Replace("'", "''") & "'"
+                strSyobyoName2 = "'" & txtByomei2.Text.Replace("'", "''") & "'"
                 ' Slots 2 to 5 insert the picker's Value as it is, while slot 1 uses the trimmed
                 ' Text.
-                If Not txtSDay2.Value Is Nothing Then strFukuyou2 = "'" & txtSDay2.Value & "'"
-                If Not txtEDay2.Value Is Nothing Then strFukuyou3 = "'" & txtEDay2.Value & "'"
-                If cmbMikomi2.Text.Length > 0 Then strFukuyou4 = "'" & cmbMikomi2.Text.Replace("'", "''") & "'"
+                If Not txtSDay2.Value Is Nothing Then strKaisiDay2 = "'" & txtSDay2.Value & "'"
+                If Not txtEDay2.Value Is Nothing Then strKanryoDay2 = "'" & txtEDay2.Value & "'"
+                If cmbMikomi2.Text.Length > 0 Then strMikomi2 = "'" & cmbMikomi2.Text.Replace("'", "''") & "'"
             End If
             '傷病名３
             If txtByomei3.Text.Length > 0 Then
-                strFukuyou5 = "'" & txtByomei3.Text.Replace("'", "''") & "'"
-                If Not txtSDay3.Value Is Nothing Then strFukuyou6 = "'" & txtSDay3.Value & "'"
-                If Not txtEDay3.Value Is Nothing Then strFukuyou7 = "'" & txtEDay3.Value & "'"
-                If cmbMikomi3.Text.Length > 0 Then strFukuyou8 = "'" & cmbMikomi3.Text.Replace("'", "''") & "'"
+                strSyobyoName3 = "'" & txtByomei3.Text.Replace("'", "''") & "'"
+                If Not txtSDay3.Value Is Nothing Then strKaisiDay3 = "'" & txtSDay3.Value & "'"
+                If Not txtEDay3.Value Is Nothing Then strKanryoDay3 = "'" & txtEDay3.Value & "'"
+                If cmbMikomi3.Text.Length > 0 Then strMikomi3 = "'" & cmbMikomi3.Text.Replace("'", "''") & "'"
             End If
             '傷病名４
             If txtByomei4.Text.Length > 0 Then
-                strFukuyou9 = "'" & txtByomei4.Text.Replace("'", "''") & "'"
-                If Not txtSDay4.Value Is Nothing Then strFukuyou10 = "'" & txtSDay4.Value & "'"
-                If Not txtEDay4.Value Is Nothing Then strTourokuDay = "'" & txtEDay4.Value & "'"
-                If cmbMikomi4.Text.Length > 0 Then strKotei = "'" & cmbMikomi4.Text.Replace("'", "''") & "'"
+                strSyobyoName4 = "'" & txtByomei4.Text.Replace("'", "''") & "'"
+                If Not txtSDay4.Value Is Nothing Then strKaisiDay4 = "'" & txtSDay4.Value & "'"
+                If Not txtEDay4.Value Is Nothing Then strKanryoDay4 = "'" & txtEDay4.Value & "'"
+                If cmbMikomi4.Text.Length > 0 Then strMikomi4 = "'" & cmbMikomi4.Text.Replace("'", "''") & "'"
             End If
             '傷病名５
             If txtByomei5.Text.Length > 0 Then
-                strGNaiyou = "'" & txtByomei5.Text.Replace("'", "''") & "'"
-                If Not txtSDay5.Value Is Nothing Then strKoukiKen = "'" & txtSDay5.Value & "'"
-                If Not txtEDay5.Value Is Nothing Then strTimeMail = "'" & txtEDay5.Value & "'"
-                If cmbMikomi5.Text.Length > 0 Then strTimeMF = "'" & cmbMikomi5.Text.Replace("'", "''") & "'"
+                strSyobyoName5 = "'" & txtByomei5.Text.Replace("'", "''") & "'"
+                If Not txtSDay5.Value Is Nothing Then strKaisiDay5 = "'" & txtSDay5.Value & "'"
+                If Not txtEDay5.Value Is Nothing Then strKanryoDay5 = "'" & txtEDay5.Value & "'"
+                If cmbMikomi5.Text.Length > 0 Then strMikomi5 = "'" & cmbMikomi5.Text.Replace("'", "''") & "'"
             End If
 
             '郵便番号
@@ -207,72 +207,70 @@ Partial Public Class frmMain
             '住所
             If txtAddress.Text.Length > 0 Then strAddress = "'" & txtAddress.Text.Replace("'", "''") & "'"
             '検査所見
-            If txtSyoken.Text.Length > 0 Then strKyufuT = "'" & txtSyoken.Text.Replace("'", "''") & "'"
+            If txtSyoken.Text.Length > 0 Then strSyoken = "'" & txtSyoken.Text.Replace("'", "''") & "'"
             '意識程度
-            If txtTeido.Text.Length > 0 Then strKennkaranoR = "'" & txtTeido.Text.Replace("'", "''") & "'"
+            If txtTeido.Text.Length > 0 Then strTeido = "'" & txtTeido.Text.Replace("'", "''") & "'"
             '意識期間
-            If txtKeizoku.Text.Length > 0 Then strKennkaMF = "'" & txtKeizoku.Text.Replace("'", "''") & "'"
+            If txtKeizoku.Text.Length > 0 Then strKeizoku = "'" & txtKeizoku.Text.Replace("'", "''") & "'"
             '既往症
             If txtKiou.Text.Length > 0 Then strKiou = "'" & txtKiou.Text.Replace("'", "''") & "'"
             '入院開始
             If Not txtNday1.Value Is Nothing Then
                 ' The end date and day count are kept only when a start date exists. Clearing the
                 ' start date nulls all three hospital columns.
-                strIsidousyaKofuID = "'" & txtNday1.Value & "'"
-                If Not txtNday2.Value Is Nothing Then strNLast = "'" & txtNday2.Value & "'"
+                strNStart = "'" & txtNday1.Value & "'"
+                If Not txtNday2.Value Is Nothing Then strNEnd = "'" & txtNday2.Value & "'"
                 '入院日数
-                If txtNNisu.Text.Length > 0 Then strNStart = "'" & txtNNisu.Text.Replace("'", "''") & "'"
+                If txtNNisu.Text.Length > 0 Then strNNisu = "'" & txtNNisu.Text.Replace("'", "''") & "'"
             End If
 
             '通院開始
             If Not txtGDay1.Value Is Nothing Then
                 ' The end date and both day counts depend on the outpatient start date, in the
                 ' same way as the hospital period.
-                strIsidousyaID = "'" & txtGDay1.Value & "'"
-                If Not txtGDay2.Value Is Nothing Then strSeiki = "'" & txtGDay2.Value & "'"
+                strGStart = "'" & txtGDay1.Value & "'"
+                If Not txtGDay2.Value Is Nothing Then strGEnd = "'" & txtGDay2.Value & "'"
                 '通院日数
-                If txtGNisu.Text.Length > 0 Then strNEnd = "'" & txtGNisu.Text.Replace("'", "''") & "'"
+                If txtGNisu.Text.Length > 0 Then strGNisu = "'" & txtGNisu.Text.Replace("'", "''") & "'"
                 '実日数
-                If txtNisu.Text.Length > 0 Then strSubeki = "'" & txtNisu.Text.Replace("'", "''") & "'"
+                If txtNisu.Text.Length > 0 Then strNisu = "'" & txtNisu.Text.Replace("'", "''") & "'"
             End If
 
             'ギプス開始
             If Not txtGipsDay1.Value Is Nothing Then
                 ' The end date and fixation device are kept only when a cast start date exists.
-                strNNisu = "'" & txtGipsDay1.Value & "'"
-                If Not txtGipsDay2.Value Is Nothing Then strGNisu = "'" & txtGipsDay2.Value & "'"
+                strGipsStart = "'" & txtGipsDay1.Value & "'"
+                If Not txtGipsDay2.Value Is Nothing Then strGipsEnd = "'" & txtGipsDay2.Value & "'"
                 '固定名
-                If txtKotei.Text.Length > 0 Then strSDay1 = "'" & txtKotei.Text.Replace("'", "''") & "'"
+                If txtKotei.Text.Length > 0 Then strKotei = "'" & txtKotei.Text.Replace("'", "''") & "'"
             End If
             '付添看護開始
             If Not txtKangoDay1.Value Is Nothing Then
                 ' The end date, day count and reason depend on the nursing start date.
-                strMFSta = "'" & txtKangoDay1.Value & "'"
-                If Not txtKangoDay2.Value Is Nothing Then strMFEnd = "'" & txtKangoDay2.Value & "'"
+                strKangoStart = "'" & txtKangoDay1.Value & "'"
+                If Not txtKangoDay2.Value Is Nothing Then strKangoEnd = "'" & txtKangoDay2.Value & "'"
                 '付添日数
-                If txtKNisu.Text.Length > 0 Then strSDay2 = "'" & txtKNisu.Text.Replace("'", "''") & "'"
+                If txtKNisu.Text.Length > 0 Then strKNisu = "'" & txtKNisu.Text.Replace("'", "''") & "'"
                 '付添理由
-                If txtRiyu.Text.Length > 0 Then strSDay3 = "'" & txtRiyu.Text.Replace("'", "''") & "'"
+                If txtRiyu.Text.Length > 0 Then strRiyu = "'" & txtRiyu.Text.Replace("'", "''") & "'"
             End If
             '転帰
-            If cmbTenki.Text.Length > 0 Then strSDay4 = "'" & cmbTenki.Text.Replace("'", "''") & "'"
+            If cmbTenki.Text.Length > 0 Then strTenki = "'" & cmbTenki.Text.Replace("'", "''") & "'"
 
             'ファイル名
-            If strPDFFileName.Length > 0 Then strSDay5 = "'" & strPDFFileName.Replace("'", "''") & "'"
+            If strPDFFileName.Length > 0 Then strFileName = "'" & strPDFFileName.Replace("'", "''") & "'"
 
-            ' Variable names do not match their columns. For example, strTourokuDay feeds 終了日4,
-            ' strSDay1 feeds 固定具 and strNStart feeds 入院日数. Follow this SET list, not the names,
-            ' when moving a value. Every column is always written, so any field left blank
-            ' overwrites the stored value with NULL.
-            strSQL = "UPDATE 診断書データ SET 氏名=" & strName & ",カナ氏名=" & strKanaName & ",性別=" & strSex & ",生年月日=" & strBirthDay & ",医師名=" & strDrName & ",傷病名1=" & strSyobyoName & ",開始日1=" & strKaisiDay & ",終了日1=" & strKanryoDay & ",見込み1=" & strTetugaku
+            ' Every column is always written, so any field left blank overwrites the stored value
+            ' with NULL.
+            strSQL = "UPDATE 診断書データ SET 氏名=" & strName & ",カナ氏名=" & strKanaName & ",性別=" & strSex & ",生年月日=" & strBirthDay & ",医師名=" & strDrName & ",傷病名1=" & strSyobyoName & ",開始日1=" & strKaisiDay & ",終了日1=" & strKanryoDay & ",見込み1=" & strMikomi
             ' The update date comes from Date.Now, converted to text with the current culture's
             ' date format.
-            strSQL = strSQL & ",受傷日=" & strJyusyoDay & ",症状経過=" & strKeikaNaiyou & ",意識障害=" & strHassyouTime & ",既往症の有無=" & strHassyouTimeF & ",後遺症の有無=" & strNinkaDay & ",診断日=" & strKakuninDay & ",更新日='" & Date.Now & "'"
-            strSQL = strSQL & ",傷病名2=" & strFukuyou1 & ",開始日2=" & strFukuyou2 & ",終了日2=" & strFukuyou3 & ",見込み2=" & strFukuyou4 & ",傷病名3=" & strFukuyou5 & ",開始日3=" & strFukuyou6 & ",終了日3=" & strFukuyou7 & ",見込み3=" & strFukuyou8
-            strSQL = strSQL & ",傷病名4=" & strFukuyou9 & ",開始日4=" & strFukuyou10 & ",終了日4=" & strTourokuDay & ",見込み4=" & strKotei & ",傷病名5=" & strGNaiyou & ",開始日5=" & strKoukiKen & ",終了日5=" & strTimeMail & ",見込み5=" & strTimeMF
-            strSQL = strSQL & ",郵便番号=" & strZip & ",住所=" & strAddress & ",検査所見=" & strKyufuT & ",意識障害程度=" & strKennkaranoR & ",意識障害期間=" & strKennkaMF & ",既往症=" & strKiou & ",入院開始=" & strIsidousyaKofuID & ",入院終了=" & strNLast & ",入院日数=" & strNStart
-            strSQL = strSQL & ",通院開始=" & strIsidousyaID & ",通院終了=" & strSeiki & ",通院日数=" & strNEnd & ",実日数=" & strSubeki & ",ギプス開始=" & strNNisu & ",ギプス終了=" & strGNisu & ",固定具=" & strSDay1
-            strSQL = strSQL & ",付添看護開始=" & strMFSta & ",付添看護終了=" & strMFEnd & ",付添日数=" & strSDay2 & ",付添理由=" & strSDay3 & ",転帰=" & strSDay4 & ",ファイル名=" & strSDay5
+            strSQL = strSQL & ",受傷日=" & strJyusyoDay & ",症状経過=" & strKeikaNaiyou & ",意識障害=" & strIshiki & ",既往症の有無=" & strKiouUmu & ",後遺症の有無=" & strKoisyoUmu & ",診断日=" & strShindanDay & ",更新日='" & Date.Now & "'"
+            strSQL = strSQL & ",傷病名2=" & strSyobyoName2 & ",開始日2=" & strKaisiDay2 & ",終了日2=" & strKanryoDay2 & ",見込み2=" & strMikomi2 & ",傷病名3=" & strSyobyoName3 & ",開始日3=" & strKaisiDay3 & ",終了日3=" & strKanryoDay3 & ",見込み3=" & strMikomi3
+            strSQL = strSQL & ",傷病名4=" & strSyobyoName4 & ",開始日4=" & strKaisiDay4 & ",終了日4=" & strKanryoDay4 & ",見込み4=" & strMikomi4 & ",傷病名5=" & strSyobyoName5 & ",開始日5=" & strKaisiDay5 & ",終了日5=" & strKanryoDay5 & ",見込み5=" & strMikomi5
+            strSQL = strSQL & ",郵便番号=" & strZip & ",住所=" & strAddress & ",検査所見=" & strSyoken & ",意識障害程度=" & strTeido & ",意識障害期間=" & strKeizoku & ",既往症=" & strKiou & ",入院開始=" & strNStart & ",入院終了=" & strNEnd & ",入院日数=" & strNNisu
+            strSQL = strSQL & ",通院開始=" & strGStart & ",通院終了=" & strGEnd & ",通院日数=" & strGNisu & ",実日数=" & strNisu & ",ギプス開始=" & strGipsStart & ",ギプス終了=" & strGipsEnd & ",固定具=" & strKotei
+            strSQL = strSQL & ",付添看護開始=" & strKangoStart & ",付添看護終了=" & strKangoEnd & ",付添日数=" & strKNisu & ",付添理由=" & strRiyu & ",転帰=" & strTenki & ",ファイル名=" & strFileName
 
             'WHEREを設定
             strWHERE = " WHERE 患者番号='" & txtCode.Text.Replace("'", "''") & "' AND 作成日='" & txtSakuseiDay.Value & "'"
