@@ -57,7 +57,7 @@ Partial Public Class frmMain
             intRC = DB_Open_SQL()
 
             'データ取得と表示
-            intRC = Set_Data2(strSQL, 0)
+            intRC = Set_Data(strSQL, 0)
 
             'DB切断
             intRC = DB_Close_SQL()
@@ -67,7 +67,7 @@ Partial Public Class frmMain
             intRC = DB_Open_Compact()
 
             'データ取得と表示
-            intRC = Set_Data(strSQL, 0)
+            intRC = Set_Data_Compact(strSQL, 0)
 
             'DB切断
             intRC = DB_Close_Compact()
@@ -115,7 +115,7 @@ Partial Public Class frmMain
                 intRC = DB_Open_SQL()
 
                 'データ取得と表示
-                intRC = Set_Data2(strSearchSQL, 1)
+                intRC = Set_Data(strSearchSQL, 1)
 
                 'DB切断
                 intRC = DB_Close_SQL()
@@ -125,7 +125,7 @@ Partial Public Class frmMain
                 intRC = DB_Open_Compact()
 
                 'データ取得と表示
-                intRC = Set_Data(strSearchSQL, 1)
+                intRC = Set_Data_Compact(strSearchSQL, 1)
                 'DB切断
                 intRC = DB_Close_Compact()
 

@@ -9,7 +9,7 @@ Partial Public Class frmMain
     ''' or a bad value throws and goes to the message box, and the fields filled before it stay on
     ''' screen.
     ''' </summary>
-    Private Function Set_Data(ByVal strWSQL As String, ByVal intWFlag As Integer) As Integer
+    Private Function Set_Data_Compact(ByVal strWSQL As String, ByVal intWFlag As Integer) As Integer
         Dim intCNT As Integer = 0
         Dim intCNT2 As Integer = 0
         Dim intCNTi As Integer
@@ -24,7 +24,7 @@ Partial Public Class frmMain
             ' This return value is kept only if an exception is thrown after the query. A normal
             ' finish overwrites it with 0, and an exception from the query itself leaves the
             ' default of 0.
-            Set_Data = basADOdotNet.Execute_Query_Compact2(strWSQL, 1)
+            Set_Data_Compact = basADOdotNet.Execute_Query_Compact2(strWSQL, 1)
 
             ' The wait cursor is set only after the query has run, so it covers filling the
             ' controls but not the query.
@@ -223,7 +223,7 @@ Partial Public Class frmMain
             End If
 
             ' Any run that finishes without an exception returns 0, whatever the query returned.
-            Set_Data = 0
+            Set_Data_Compact = 0
         Catch exp As Exception
             ' The cursor is reset before the message box so the dialog is not shown with the wait
             ' cursor.
@@ -235,11 +235,11 @@ Partial Public Class frmMain
     End Function
 
     ''' <summary>
-    ''' Same as Set_Data but reads through Execute_Query and sqlDataRdr. The column names and the
-    ''' intWFlag and chkPerson rules match, so a change to one usually needs the same change in the
-    ''' other.
+    ''' Same as Set_Data_Compact but reads through Execute_Query and sqlDataRdr. The column names
+    ''' and the intWFlag and chkPerson rules match, so a change to one usually needs the same change
+    ''' in the other.
     ''' </summary>
-    Private Function Set_Data2(ByVal strWSQL As String, ByVal intWFlag As Integer) As Integer
+    Private Function Set_Data(ByVal strWSQL As String, ByVal intWFlag As Integer) As Integer
         Dim intCNT As Integer = 0
         Dim intCNT2 As Integer = 0
         Dim intCNTi As Integer
@@ -251,9 +251,9 @@ Partial Public Class frmMain
         Dim strWDate As String = ""
 
         Try
-            ' As in Set_Data, this value survives only if an exception is thrown later in the Try
-            ' block.
-            Set_Data2 = basADOdotNet.Execute_Query(strWSQL, 1)
+            ' As in Set_Data_Compact, this value survives only if an exception is thrown later in the
+            ' Try block.
+            Set_Data = basADOdotNet.Execute_Query(strWSQL, 1)
 
             Cursor.Current = Cursors.WaitCursor
 
@@ -273,8 +273,8 @@ Partial Public Class frmMain
                     If basADOdotNet.sqlDataRdr.Item("郵便番号").ToString.Trim().Length > 0 Then
                         txtZip.Text = basADOdotNet.sqlDataRdr.Item("郵便番号").ToString.Trim()
                     End If
-                    ' Unlike Set_Data, the address is written even when blank, so an empty column
-                    ' clears the field here.
+                    ' Unlike Set_Data_Compact, the address is written even when blank, so an empty
+                    ' column clears the field here.
                     txtAddress.Text = basADOdotNet.sqlDataRdr.Item("住所").ToString.Trim()
 
                     ' When chkPerson is checked, only identity and address are loaded.
@@ -434,7 +434,7 @@ Partial Public Class frmMain
             End If
 
             ' Any run without an exception returns 0.
-            Set_Data2 = 0
+            Set_Data = 0
         Catch exp As Exception
             Cursor.Current = Cursors.Default
             MessageBox.Show(exp.Message, "エラー発生", MessageBoxButtons.OK, MessageBoxIcon.Warning)
