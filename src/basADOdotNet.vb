@@ -137,12 +137,8 @@ Module basADOdotNet
         Return 0
     End Function
 
-    Public Function Execute_Query_Compact(ByVal strSQL As String, ByVal intMode As Integer) As Integer
-        Return Execute_Query_Compact2(strSQL, intMode)
-    End Function
-
     ''' <summary>intMode 0: 更新系SQLの実行、1・2: SqlCeResultSet に読み込む</summary>
-    Public Function Execute_Query_Compact2(ByVal strSQL As String, ByVal intMode As Integer) As Integer
+    Public Function Execute_Query_Compact(ByVal strSQL As String, ByVal intMode As Integer) As Integer
         Try
             If SqlCeResultSet IsNot Nothing Then SqlCeResultSet.Close()
             SqlCeResultSet = Nothing

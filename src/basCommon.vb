@@ -13,10 +13,6 @@ Module basCommon
         Return Application.StartupPath
     End Function
 
-    Public Function Get_AppPath2() As String
-        Return Get_AppPath()
-    End Function
-
     ''' <summary>拡張子を除いたプログラム名(設定ファイルは プログラム名.ini)</summary>
     Public Function Get_AppExeName2() As String
         Return Path.GetFileNameWithoutExtension(System.Reflection.Assembly.GetExecutingAssembly().Location)

@@ -86,7 +86,7 @@ Module basShindansyo_Jibai
             Else
                 'DBオープン
                 intRtn = DB_Open_Compact()
-                intRtn = Execute_Query_Compact2(SQLstr, 2)
+                intRtn = Execute_Query_Compact(SQLstr, 2)
 
                 If basADOdotNet.SqlCeResultSet IsNot Nothing AndAlso basADOdotNet.SqlCeResultSet.HasRows Then
                     While basADOdotNet.SqlCeResultSet.Read()

@@ -159,7 +159,7 @@ Public Class frmDataSelect
             End With
 
             'データリーダーオープン
-            Set_Data_Compact = Execute_Query_Compact2(strWSQL, 1)
+            Set_Data_Compact = Execute_Query_Compact(strWSQL, 1)
             Cursor.Current = Cursors.WaitCursor
 
             If SqlCeResultSet IsNot Nothing AndAlso SqlCeResultSet.HasRows Then

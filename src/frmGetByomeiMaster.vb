@@ -193,7 +193,7 @@ Public Class frmGetByomeiMaster
             Dim strDeleteSQL As String
             strDeleteSQL = "DELETE FROM 傷病名マスタ WHERE 区分='B'"
 
-            lngRTN = Execute_Query_Compact2(strDeleteSQL, 0)
+            lngRTN = Execute_Query_Compact(strDeleteSQL, 0)
 
             strSQL = "INSERT INTO 傷病名マスタ (コード,区分,名称,カナ名称,単独使用禁止) VALUES ("
 
@@ -207,7 +207,7 @@ Public Class frmGetByomeiMaster
 
                     strWFieldValues = "'" & Replace(strFields(2), "'", "''") & "','" & Replace(strFields(1), "'", "''") & "','" & Replace(strFields(5), "'", "''") & "','" & Replace(strFields(9), "'", "''") & "','" & Replace(strFields(19), "'", "''") & "'"
 
-                    lngRTN = Execute_Query_Compact2(strSQL & strWFieldValues & ")", 0)
+                    lngRTN = Execute_Query_Compact(strSQL & strWFieldValues & ")", 0)
 
                 End If
 

@@ -191,7 +191,7 @@ Public Class frmGetSyusyokuMaster
 
             Dim strDeleteSQL As String
             strDeleteSQL = "DELETE FROM 傷病名マスタ WHERE 区分='Z'"
-            lngRTN = Execute_Query_Compact2(strDeleteSQL, 0)
+            lngRTN = Execute_Query_Compact(strDeleteSQL, 0)
 
             strSQL = "INSERT INTO 傷病名マスタ (コード,区分,名称,カナ名称,単独使用禁止) VALUES ("
 
@@ -205,7 +205,7 @@ Public Class frmGetSyusyokuMaster
 
                     strWFieldValues = "'" & Replace(strFields(2), "'", "''") & "','" & Replace(strFields(1), "'", "''") & "','" & Replace(strFields(6), "'", "''") & "','" & Replace(strFields(9), "'", "''") & "','0'"
 
-                    lngRTN = Execute_Query_Compact2(strSQL & strWFieldValues & ")", 0)
+                    lngRTN = Execute_Query_Compact(strSQL & strWFieldValues & ")", 0)
 
                 End If
 

@@ -496,7 +496,7 @@ Partial Public Class frmMain
 
     Private Sub mnuHelpManual_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuHelpManual.Click
 
-        System.Diagnostics.Process.Start(Get_AppPath2() & "\manual.pdf")
+        System.Diagnostics.Process.Start(Get_AppPath() & "\manual.pdf")
 
     End Sub
 

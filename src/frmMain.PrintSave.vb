@@ -59,7 +59,7 @@ Partial Public Class frmMain
                     stPdfFile = strSaveForder & "\診断書" & "-" & Date.Now.ToString("yyyyMMdd-HHmmss") & ".pdf"
                 End If
 
-                strPrintFileName = Get_AppPath2() & "\診断書.xls"
+                strPrintFileName = Get_AppPath() & "\診断書.xls"
 
                 ' The template must be named before Start.File opens it.
                 .FileName = strPrintFileName

@@ -24,7 +24,7 @@ Partial Public Class frmMain
             ' This return value is kept only if an exception is thrown after the query. A normal
             ' finish overwrites it with 0, and an exception from the query itself leaves the
             ' default of 0.
-            Set_Data_Compact = basADOdotNet.Execute_Query_Compact2(strWSQL, 1)
+            Set_Data_Compact = basADOdotNet.Execute_Query_Compact(strWSQL, 1)
 
             ' The wait cursor is set only after the query has run, so it covers filling the
             ' controls but not the query.

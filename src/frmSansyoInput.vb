@@ -219,7 +219,7 @@ Public Class frmSansyoInput
         Try
             'ロード
             Cursor.Current = Cursors.WaitCursor
-            intRtn = Execute_Query_Compact2(strQuery, 1)
+            intRtn = Execute_Query_Compact(strQuery, 1)
             If Not SqlCeResultSet Is Nothing AndAlso SqlCeResultSet.HasRows Then
                 Do While SqlCeResultSet.Read
                     intLoop = intLoop + 1
@@ -270,7 +270,7 @@ Public Class frmSansyoInput
             End With
 
 
-            intRtn = Execute_Query_Compact2(strQuery, 1)
+            intRtn = Execute_Query_Compact(strQuery, 1)
             'ロード
             Cursor.Current = Cursors.WaitCursor
             Dim wPanel = Me.dgvData

@@ -170,7 +170,7 @@ Public Class frmSearch
 
             strFileName = "自賠責診断書データ-" & Date.Now.ToString("yyyyMMdd-HHmmss") & ".csv"
             ' An empty name from the save dialog skips the export without a message.
-            strCSVFName = Get_FileName(strFileName, Get_AppPath2, "CSVファイル(*.csv)|*.csv|すべてのファイル(*.*)|*.*", "保存ファイル名")
+            strCSVFName = Get_FileName(strFileName, Get_AppPath, "CSVファイル(*.csv)|*.csv|すべてのファイル(*.*)|*.*", "保存ファイル名")
             If strCSVFName.Length > 0 Then
                 intRtn = DGV2CSV(dgvData, strCSVFName)
                 ' DGV2CSV returns 0 on success. Any other value is reported as a failure to save.
@@ -530,9 +530,7 @@ Public Class frmSearch
             dgv.Visible = True
             dgv = Nothing
 
-            ' Uses Execute_Query_Compact2, not the Execute_Query_Compact that the delete uses, so
-            ' that SqlCeResultSet holds the rows read below.
-            Set_Data_Compact = Execute_Query_Compact2(strWSQL, 1)
+            Set_Data_Compact = Execute_Query_Compact(strWSQL, 1)
 
             Cursor.Current = System.Windows.Forms.Cursors.WaitCursor
 
