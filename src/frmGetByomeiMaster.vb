@@ -33,9 +33,9 @@ Public Class frmGetByomeiMaster
         'http://www.iryohoken.go.jp/shinryohoshu/sonota.html#master
         '「その他関連資料」→「マスターデータ」からnの最新版をダウンロード
         Dim strWURL As String = "http://www.iryohoken.go.jp/shinryohoshu/downloadMenu/bFile"
-        Dim strWFile As String
+        Dim strWError As String
         Dim strWDIR As String
-        Dim strWFileLZH As String = ""
+        Dim strWFileZip As String = ""
         Dim strWFileTXT As String = ""
         Dim strWURLPath As String
 
@@ -46,15 +46,15 @@ Public Class frmGetByomeiMaster
         strWURLPath = "http://www.iryohoken.go.jp/shinryohoshu/downloadMenu/"
         Dim wc As New System.Net.WebClient
         wc.Encoding = System.Text.Encoding.GetEncoding(932)
-        strWFileLZH = strWDIR & "\work" & "\b.zip"
-        strWFile = ""
+        strWFileZip = strWDIR & "\work" & "\b.zip"
+        strWError = ""
         Timer1.Enabled = False
 
         Cursor.Current = Cursors.WaitCursor
         Me.lbMSG.Text = "診療情報提供サービスから最新のマスタをダウンロードします。"
-        strWFile = DownLoadFile_VBOnly(strWURL, strWFileLZH)
+        strWError = DownLoadFile_VBOnly(strWURL, strWFileZip)
 
-        If strWFile.Length = 0 Then
+        If strWError.Length = 0 Then
 
             '解凍処理
             '①対象となるzipファイル（ｂ_から始まるファイル名）をworkフォルダへダウンロード
@@ -62,30 +62,30 @@ Public Class frmGetByomeiMaster
 
             Me.lbMSG.Text = "ダウンロードファイルを解凍しています。"
             Application.DoEvents()
-            Decompression(strWFileLZH, strWDIR & "\work", strWDIR & strLhasaExe)
+            Decompression(strWFileZip, strWDIR & "\work", strWDIR & strLhasaExe)
             Application.DoEvents()
 
             Dim strFiles() As String
-            Dim strMasterFileLZH As String
+            Dim strMasterFile As String
             strFiles = IO.Directory.GetFiles(strWDIR & "\work", "b_*")
             Array.Sort(strFiles)
 
-            strMasterFileLZH = ""
+            strMasterFile = ""
             If strFiles.Length > 0 Then
 
-                strMasterFileLZH = strFiles(strFiles.Length - 1)
+                strMasterFile = strFiles(strFiles.Length - 1)
 
             End If
 
-            If IO.File.Exists(strMasterFileLZH) = True Then
+            If IO.File.Exists(strMasterFile) = True Then
 
                 'データベースへ保管
                 Me.lbMSG.Text = "データを保存しています。"
 
                 If intDBType = 1 Then
-                    lngRTN = Byomei_Data_Put(strMasterFileLZH)
+                    lngRTN = Byomei_Data_Put(strMasterFile)
                 Else
-                    lngRTN = Byomei_Data_Put_Compact(strMasterFileLZH)
+                    lngRTN = Byomei_Data_Put_Compact(strMasterFile)
                 End If
                 Cursor.Current = Cursors.Default
                 '終了
@@ -98,7 +98,7 @@ Public Class frmGetByomeiMaster
 
         Else
             Cursor.Current = Cursors.Default
-            MessageBox.Show("エラー発生：" & strWFile, "ダウンロードエラー", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            MessageBox.Show("エラー発生：" & strWError, "ダウンロードエラー", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End If
 
         Me.Close()
