@@ -173,10 +173,7 @@ Public Class frmByomei_ORCA
     Private Sub cmdTenki_Click(sender As Object, e As System.EventArgs) Handles cmdTenki.Click
         ' This writes into the default frmMain instance, so the copy lands in the main certificate
         ' form already in use.
-        Dim frmWork As frmMain
-        frmWork = frmMain
-
-        With frmWork
+        With frmMain
             '主病名
             If Me.txtByomei1.Text.Length > 0 Then
                 .txtByomei1.Text = Me.txtByomei1.Text
@@ -232,7 +229,6 @@ Public Class frmByomei_ORCA
     Private Sub frmByomei_ORCA_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
         Dim intRet As Integer
         Dim strWSQL As String
-        Dim strWHERE As String
         Dim strPtnum As String
 
         Me.Icon = frmMain.Icon
@@ -297,12 +293,6 @@ Public Class frmByomei_ORCA
         Dim intRet As Integer = -1
         Dim intRowIdx As Integer = 0
         Dim intLoopCnt As Integer = 0
-        Dim intRecCnt As Integer = 0
-        Dim intLoopCnt2 As Integer = 0
-        Dim strMsg As String = ""
-        Dim strErrCloumn As String = ""
-        Dim s As Integer = 0
-        Dim e As Integer = 0
 
         Try
 
@@ -332,7 +322,6 @@ Public Class frmByomei_ORCA
                 ' The index starts at -1 and is incremented before each Rows.Add. It therefore
                 ' equals the new row's index, which holds only because the grid was emptied above.
                 intRowIdx = -1
-                intRecCnt = 0
                 With Me.dgvData
                     ' The grid stays hidden while rows are added and is shown again afterwards.
                     .Visible = False

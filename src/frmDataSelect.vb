@@ -62,12 +62,7 @@ Public Class frmDataSelect
 
     Private Function Set_Data(ByVal strWSQL As String) As Integer
         Dim sRow As Integer = 0
-        Dim sCols As Integer = 0
         Dim i As Integer = 0
-        Dim j As Integer = 0
-        Dim sWork As String = ""
-        Dim sWork2 As String = ""
-        Dim sWork3 As String = ""
 
         Try
             'データグリッドをクリアする
@@ -92,7 +87,6 @@ Public Class frmDataSelect
                 ' Starting at -1 makes the first added row index 0. Row indexes match because the
                 ' grid was just cleared and has no new-row placeholder.
                 sRow = -1
-                sCols = 0
 
                 With dgvData
                     .Visible = False
@@ -108,8 +102,6 @@ Public Class frmDataSelect
                         .Rows(sRow).Cells(4).Value = sqlDataRdr.Item("開始日1").ToString().Replace(" 0:00:00", "").Trim()
                         .Rows(sRow).Cells(5).Value = sqlDataRdr.Item("終了日1").ToString().Replace(" 0:00:00", "").Trim()
                         .Rows(sRow).Cells(6).Value = sqlDataRdr.Item("見込み1").ToString().Trim()
-
-                        sCols = sCols + 1
 
                         ' Keeps the window responsive while rows load; the grid stays hidden until
                         ' all rows are added.
@@ -139,12 +131,7 @@ Public Class frmDataSelect
     ''' </summary>
     Private Function Set_Data_Compact(ByVal strWSQL As String) As Integer
         Dim sRow As Integer = 0
-        Dim sCols As Integer = 0
         Dim i As Integer = 0
-        Dim j As Integer = 0
-        Dim sWork As String = ""
-        Dim sWork2 As String = ""
-        Dim sWork3 As String = ""
 
         Try
             'データグリッドをクリアする
@@ -164,7 +151,6 @@ Public Class frmDataSelect
 
             If SqlCeResultSet IsNot Nothing AndAlso SqlCeResultSet.HasRows Then
                 sRow = -1
-                sCols = 0
 
                 With dgvData
                     .Visible = False
@@ -179,8 +165,6 @@ Public Class frmDataSelect
                         .Rows(sRow).Cells(4).Value = SqlCeResultSet.Item("開始日1").ToString().Replace(" 0:00:00", "").Trim()
                         .Rows(sRow).Cells(5).Value = SqlCeResultSet.Item("終了日1").ToString().Replace(" 0:00:00", "").Trim()
                         .Rows(sRow).Cells(6).Value = SqlCeResultSet.Item("見込み1").ToString().Trim()
-
-                        sCols = sCols + 1
 
                         Application.DoEvents()
                     End While

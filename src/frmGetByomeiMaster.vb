@@ -36,16 +36,11 @@ Public Class frmGetByomeiMaster
         Dim strWError As String
         Dim strWDIR As String
         Dim strWFileZip As String = ""
-        Dim strWFileTXT As String = ""
-        Dim strWURLPath As String
 
         Dim lngRTN As Integer
 
         strWDIR = Get_AppPath()
 
-        strWURLPath = "http://www.iryohoken.go.jp/shinryohoshu/downloadMenu/"
-        Dim wc As New System.Net.WebClient
-        wc.Encoding = System.Text.Encoding.GetEncoding(932)
         strWFileZip = strWDIR & "\work" & "\b.zip"
         strWError = ""
         Timer1.Enabled = False
@@ -108,20 +103,13 @@ Public Class frmGetByomeiMaster
 
     Private Function Byomei_Data_Put(ByVal strWFile As String) As Integer
 
-        Dim strInData As String = ""
-        Dim intCnt As Integer = 0
-
         Dim strFields() As String
 
-        Dim strKEY1 As String = ""
-        Dim strKey2 As String = ""
         Dim lngRTN As Integer
         Dim strSQL As String
 
         Dim strWFieldValues As String
         Dim lngWCount As Integer
-
-        Dim strWkey1 As String = ""
 
         lngWCount = 0
         '件数
@@ -166,20 +154,13 @@ Public Class frmGetByomeiMaster
 
     Private Function Byomei_Data_Put_Compact(ByVal strWFile As String) As Integer
 
-        Dim strInData As String = ""
-        Dim intCnt As Integer = 0
-
         Dim strFields() As String
 
-        Dim strKEY1 As String = ""
-        Dim strKey2 As String = ""
         Dim lngRTN As Integer
         Dim strSQL As String
 
         Dim strWFieldValues As String
         Dim lngWCount As Integer
-
-        Dim strWkey1 As String = ""
 
         lngWCount = 0
         '件数

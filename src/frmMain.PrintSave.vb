@@ -10,23 +10,16 @@ Partial Public Class frmMain
     Private Function Print_Start() As Integer
         Dim strPrintFileName As String
 
-        Dim i As Integer
         Dim x As Integer
         Dim flState As Boolean
         Dim lngCode As Integer
-        Dim strForderName As String
         Dim stPdfFile As String
 
-        Dim strBase As String = ""
         Dim strSaveForder As String = ""
 
-        Dim strDate As String
         x = 0
 
-        strBase = ""
-
         stPdfFile = ""
-        strDate = ""
 
         Try
 

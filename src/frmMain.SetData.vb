@@ -10,15 +10,6 @@ Partial Public Class frmMain
     ''' screen.
     ''' </summary>
     Private Function Set_Data_Compact(ByVal strWSQL As String, ByVal intWFlag As Integer) As Integer
-        Dim intCNT As Integer = 0
-        Dim intCNT2 As Integer = 0
-        Dim intCNTi As Integer
-        Dim intCNTj As Integer
-        intCNTi = 0
-        intCNTj = 0
-        Dim strWk As String = ""
-        Dim strWk2 As String = ""
-        Dim strWDate As String = ""
 
         Try
             ' This return value is kept only if an exception is thrown after the query. A normal
@@ -31,19 +22,16 @@ Partial Public Class frmMain
             Cursor.Current = Cursors.WaitCursor
 
             If basADOdotNet.SqlCeResultSet IsNot Nothing AndAlso basADOdotNet.SqlCeResultSet.HasRows Then
-                intCNT = -1
                 ' Only the first row is used, because the Exit Do at the end of the body always
                 ' leaves the loop after one pass.
                 Do While (basADOdotNet.SqlCeResultSet.Read())
-                    intCNT = intCNT + 1
                     txtCode.Text = basADOdotNet.SqlCeResultSet.Item("患者番号").ToString.Trim()
                     txtName.Text = basADOdotNet.SqlCeResultSet.Item("氏名").ToString.Trim()
                     txtKana.Text = basADOdotNet.SqlCeResultSet.Item("カナ氏名").ToString.Trim()
                     cmbSex.Text = basADOdotNet.SqlCeResultSet.Item("性別").ToString.Trim()
                     ' CDate parses the text with the current culture. A blank or unparsable birth
                     ' date throws here and stops the load before the address and later fields.
-                    strWk = Convert_Date_Wareki(CDate(basADOdotNet.SqlCeResultSet.Item("生年月日").ToString.Trim()), 3)
-                    txtBirth.Text = strWk
+                    txtBirth.Text = Convert_Date_Wareki(CDate(basADOdotNet.SqlCeResultSet.Item("生年月日").ToString.Trim()), 3)
 
                     ' Most fields below are written only when the column is non-blank. A blank
                     ' column leaves whatever the control already showed, so values from an earlier
@@ -149,7 +137,6 @@ Partial Public Class frmMain
                         If basADOdotNet.SqlCeResultSet.Item("入院日数").ToString.Trim().Length > 0 Then
                             txtNNisu.Text = basADOdotNet.SqlCeResultSet.Item("入院日数").ToString.Trim()
                         End If
-                        strWk = basADOdotNet.SqlCeResultSet.Item("入院日数").ToString
 
                         If basADOdotNet.SqlCeResultSet.Item("入院開始").ToString.Trim().Length > 0 Then
                             txtNday1.Value = basADOdotNet.SqlCeResultSet.Item("入院開始")
@@ -240,15 +227,6 @@ Partial Public Class frmMain
     ''' in the other.
     ''' </summary>
     Private Function Set_Data(ByVal strWSQL As String, ByVal intWFlag As Integer) As Integer
-        Dim intCNT As Integer = 0
-        Dim intCNT2 As Integer = 0
-        Dim intCNTi As Integer
-        Dim intCNTj As Integer
-        intCNTi = 0
-        intCNTj = 0
-        Dim strWk As String = ""
-        Dim strWk2 As String = ""
-        Dim strWDate As String = ""
 
         Try
             ' As in Set_Data_Compact, this value survives only if an exception is thrown later in the
@@ -259,16 +237,13 @@ Partial Public Class frmMain
 
             ' Only the first row is read. The reader is closed only when it had rows.
             If basADOdotNet.sqlDataRdr IsNot Nothing AndAlso basADOdotNet.sqlDataRdr.HasRows Then
-                intCNT = -1
                 Do While (basADOdotNet.sqlDataRdr.Read())
-                    intCNT = intCNT + 1
                     txtCode.Text = basADOdotNet.sqlDataRdr.Item("患者番号").ToString.Trim()
                     txtName.Text = basADOdotNet.sqlDataRdr.Item("氏名").ToString.Trim()
                     txtKana.Text = basADOdotNet.sqlDataRdr.Item("カナ氏名").ToString.Trim()
                     cmbSex.Text = basADOdotNet.sqlDataRdr.Item("性別").ToString.Trim()
                     ' A blank or unparsable birth date throws here and stops the load.
-                    strWk = Convert_Date_Wareki(CDate(basADOdotNet.sqlDataRdr.Item("生年月日").ToString.Trim()), 3)
-                    txtBirth.Text = strWk
+                    txtBirth.Text = Convert_Date_Wareki(CDate(basADOdotNet.sqlDataRdr.Item("生年月日").ToString.Trim()), 3)
 
                     If basADOdotNet.sqlDataRdr.Item("郵便番号").ToString.Trim().Length > 0 Then
                         txtZip.Text = basADOdotNet.sqlDataRdr.Item("郵便番号").ToString.Trim()

@@ -148,18 +148,14 @@ Public Class frmSansyoInput
         Dim strQuery As String
         Dim intLoop As Integer
         Dim intRtn As Integer
-        Dim intDataKensu As Integer
         Dim intRow As Integer
-        Dim intColumn As Integer
         Dim intCnt As Integer
         ' The <> condition fills the grid with every other patient's entries, with no row limit. A
         ' null value shows as a blank row.
         strQuery = "SELECT " & strWWord & " AS データ" & " FROM 診断書データ" _
                     & " WHERE 患者番号<>'" & Replace(strNowKanjyaCode, "'", "''") & "'" _
                     & " ORDER BY 作成日 DESC"
-        intDataKensu = 0
         intLoop = 0
-        intColumn = 0
         Try
 
             'グリッドをクリアする
@@ -180,19 +176,16 @@ Public Class frmSansyoInput
             'ロード
             Cursor.Current = Cursors.WaitCursor
             'sqlDataRdrはExecute の中で設定されている
-            Dim wPanel = Me.dgvData
             If Not sqlDataRdr Is Nothing AndAlso sqlDataRdr.HasRows Then
                 intRow = -1
-                intColumn = 0
                 ' The grid is hidden while rows are added so it is not repainted per row. It is
                 ' shown again after the Try, even when an error occurred.
-                wPanel.Visible = False
+                Me.dgvData.Visible = False
                 Do While sqlDataRdr.Read
                     intRow = intRow + 1
                     ' The grid was just emptied, so each added row lands at index intRow.
-                    wPanel.Rows.Add()
-                    wPanel.Rows(intRow).Cells(0).Value = sqlDataRdr("データ").ToString.Trim
-                    intDataKensu = intDataKensu + 1     'データのある件数をカウントする
+                    Me.dgvData.Rows.Add()
+                    Me.dgvData.Rows(intRow).Cells(0).Value = sqlDataRdr("データ").ToString.Trim
 
                     System.Windows.Forms.Application.DoEvents()
                 Loop
@@ -246,16 +239,12 @@ Public Class frmSansyoInput
         Dim strQuery As String
         Dim intLoop As Integer
         Dim intRtn As Integer
-        Dim intDataKensu As Integer
         Dim intRow As Integer
-        Dim intColumn As Integer
         Dim intCnt As Integer
         strQuery = "SELECT " & strWWord & " AS データ" & " FROM 診断書データ" _
                        & " WHERE 患者番号<>'" & Replace(strNowKanjyaCode, "'", "''") & "'" _
                        & " ORDER BY 作成日 DESC"
-        intDataKensu = 0
         intLoop = 0
-        intColumn = 0
         Try
 
             'グリッドをクリアする
@@ -273,16 +262,13 @@ Public Class frmSansyoInput
             intRtn = Execute_Query_Compact(strQuery, 1)
             'ロード
             Cursor.Current = Cursors.WaitCursor
-            Dim wPanel = Me.dgvData
             If Not SqlCeResultSet Is Nothing AndAlso SqlCeResultSet.HasRows Then
                 intRow = -1
-                intColumn = 0
-                wPanel.Visible = False
+                Me.dgvData.Visible = False
                 Do While SqlCeResultSet.Read
                     intRow = intRow + 1
-                    wPanel.Rows.Add()
-                    wPanel.Rows(intRow).Cells(0).Value = SqlCeResultSet("データ").ToString.Trim
-                    intDataKensu = intDataKensu + 1     'データのある件数をカウントする
+                    Me.dgvData.Rows.Add()
+                    Me.dgvData.Rows(intRow).Cells(0).Value = SqlCeResultSet("データ").ToString.Trim
 
                     System.Windows.Forms.Application.DoEvents()
                 Loop

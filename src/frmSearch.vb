@@ -336,13 +336,8 @@ Public Class frmSearch
     ''' </summary>
     Private Function Set_Data(strWSQL As String) As Integer
 
-        Dim strBirth As String
         Dim recordCnt As Integer = 0
         Dim i As Integer = 0
-        Dim j As Integer = 0
-        Dim strEmpty As String = ""
-        Dim strTBCLGNo As String = ""
-        Dim strTBCLGName As String = ""
 
         Try
 
@@ -373,7 +368,6 @@ Public Class frmSearch
                     ' Rows.Add appending at the end.
                     recordCnt = -1
 
-                    j = 0
                     Dim dgvD As DataGridView = dgvData
                     dgvD.Visible = False
 
@@ -392,8 +386,7 @@ Public Class frmSearch
                         ' CDate needs a parseable birth date. A blank or bad value throws into the
                         ' Catch, which ends loading. Rows added before that point stay in the
                         ' grid.
-                        strBirth = Convert_Date_Wareki(CDate(sqlDataRdr("生年月日").ToString.Trim), 3)
-                        dgvD.Rows(recordCnt).Cells(3).Value = strBirth '生年月日
+                        dgvD.Rows(recordCnt).Cells(3).Value = Convert_Date_Wareki(CDate(sqlDataRdr("生年月日").ToString.Trim), 3) '生年月日
                         dgvD.Rows(recordCnt).Cells(4).Value = sqlDataRdr("住所").ToString.Trim '住所
                         ' Removing "0:00:00" leaves only the date part of a value stored at
                         ' midnight. Any other time of day keeps its full time text.
@@ -469,7 +462,6 @@ Public Class frmSearch
                         End If
                         dgvD.Rows(recordCnt).Cells(52).Value = sqlDataRdr("ID").ToString.Trim   'ID
 
-                        j = j + 1
                         ' DoEvents runs for every row so the window keeps repainting during a long
                         ' read. This also lets other buttons fire while the grid is still filling.
                         Application.DoEvents()
@@ -506,13 +498,8 @@ Public Class frmSearch
     ''' </summary>
     Private Function Set_Data_Compact(strWSQL As String) As Integer
 
-        Dim strBirth As String
         Dim recordCnt As Integer = 0
         Dim i As Integer = 0
-        Dim j As Integer = 0
-        Dim strEmpty As String = ""
-        Dim strTBCLGNo As String = ""
-        Dim strTBCLGName As String = ""
 
         Try
 
@@ -539,7 +526,6 @@ Public Class frmSearch
 
                     recordCnt = -1
 
-                    j = 0
                     Dim dgvD As DataGridView = dgvData
                     dgvD.Visible = False
 
@@ -555,8 +541,7 @@ Public Class frmSearch
                         dgvD.Rows(recordCnt).Cells(2).Value = SqlCeResultSet("性別").ToString.Trim '性別
                         ' A birth date that CDate cannot parse throws into the Catch and stops
                         ' loading.
-                        strBirth = Convert_Date_Wareki(CDate(SqlCeResultSet("生年月日").ToString.Trim), 3)
-                        dgvD.Rows(recordCnt).Cells(3).Value = strBirth '生年月日
+                        dgvD.Rows(recordCnt).Cells(3).Value = Convert_Date_Wareki(CDate(SqlCeResultSet("生年月日").ToString.Trim), 3) '生年月日
                         dgvD.Rows(recordCnt).Cells(4).Value = SqlCeResultSet("住所").ToString.Trim '住所
                         dgvD.Rows(recordCnt).Cells(5).Value = SqlCeResultSet("作成日").ToString.Replace("0:00:00", "").Trim  '作成日
                         dgvD.Rows(recordCnt).Cells(6).Value = SqlCeResultSet("診断日").ToString.Replace("0:00:00", "").Trim '診断日
@@ -627,7 +612,6 @@ Public Class frmSearch
                         End If
                         dgvD.Rows(recordCnt).Cells(52).Value = SqlCeResultSet("ID").ToString.Trim   'ID
 
-                        j = j + 1
                         Application.DoEvents()
 
                     End While
