@@ -36,15 +36,15 @@ Module basORCA
     Public Function Get_Sys_ORCA2() As Integer
         Dim strResult As New System.Text.StringBuilder(256)
         Dim strKey As String = Get_IniFileName()
-        GetPrivateProfileString("ORCA", "IPAddress", "", strResult, 256, strKey)
+        GetPrivateProfileString("ORCA", "IPAddress", "", strResult, strResult.Capacity, strKey)
         strORCAIPAddress = strResult.ToString
-        GetPrivateProfileString("ORCA", "Port", "5432", strResult, 256, strKey)
+        GetPrivateProfileString("ORCA", "Port", "5432", strResult, strResult.Capacity, strKey)
         strORCAPort = strResult.ToString
-        GetPrivateProfileString("ORCA", "DBName", "orca", strResult, 256, strKey)
+        GetPrivateProfileString("ORCA", "DBName", "orca", strResult, strResult.Capacity, strKey)
         strORCADBName = strResult.ToString
-        GetPrivateProfileString("ORCA", "User", "orca", strResult, 256, strKey)
+        GetPrivateProfileString("ORCA", "User", "orca", strResult, strResult.Capacity, strKey)
         strORCAUser = strResult.ToString
-        GetPrivateProfileString("ORCA", "Password", "", strResult, 256, strKey)
+        GetPrivateProfileString("ORCA", "Password", "", strResult, strResult.Capacity, strKey)
         strORCAPassword = strResult.ToString
         Return 0
     End Function

@@ -9,9 +9,9 @@ Module basZipService
 
     Public Function Get_Sys_ZipService() As Integer
         Dim strResult As New System.Text.StringBuilder(256)
-        GetPrivateProfileString("ZipService", "Use", "0", strResult, 256, Get_IniFileName())
+        GetPrivateProfileString("ZipService", "Use", "0", strResult, strResult.Capacity, Get_IniFileName())
         intZipWebService = CInt(Val(strResult.ToString))
-        GetPrivateProfileString("ZipService", "Address", "", strResult, 256, Get_IniFileName())
+        GetPrivateProfileString("ZipService", "Address", "", strResult, strResult.Capacity, Get_IniFileName())
         strZipWebServiceAddress = strResult.ToString
         Return 0
     End Function
